@@ -1,0 +1,59 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MdiManager As Infragistics.Win.UltraWinTabbedMdi.UltraTabbedMdiManager
+    Friend WithEvents _frmMainAutoHideControl As Infragistics.Win.UltraWinDock.AutoHideControl
+    Friend WithEvents DockManager As Infragistics.Win.UltraWinDock.UltraDockManager
+    Friend WithEvents _frmMainUnpinnedTabAreaTop As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmMainUnpinnedTabAreaBottom As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmMainUnpinnedTabAreaLeft As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmMainUnpinnedTabAreaRight As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmMain_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frmMain_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frmMain_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frmMain_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents StatusBar As Infragistics.Win.UltraWinStatusBar.UltraStatusBar
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents tvFileBrowser As System.Windows.Forms.TreeView
+    Friend WithEvents tvScriptRef As System.Windows.Forms.TreeView
+    Friend WithEvents imlErrorList As System.Windows.Forms.ImageList
+    Friend WithEvents lvwErrorList As ETScript4.clsListView
+    Friend WithEvents colType As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colTime As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colDescription As System.Windows.Forms.ColumnHeader
+    Friend WithEvents pnlScriptRefText As System.Windows.Forms.Panel
+    Friend WithEvents txtSC_Descr As System.Windows.Forms.TextBox
+    Friend WithEvents lblSC_Descr As System.Windows.Forms.Label
+    Friend WithEvents txtSC_Usage As System.Windows.Forms.TextBox
+    Friend WithEvents lblSC_Usage As System.Windows.Forms.Label
+    Friend WithEvents tt As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+    Friend WithEvents abTimer As System.Windows.Forms.Timer
+    Friend WithEvents FileBrowserToolBar As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents imlFileBrowser As System.Windows.Forms.ImageList
+    Friend WithEvents tabAccumList As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents tabBraceCount As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents FileBrowserPanel As System.Windows.Forms.Panel
+    Friend WithEvents _FileBrowserPanel_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FileBrowserPanel_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FileBrowserPanel_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _FileBrowserPanel_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents ScriptRefPanel As System.Windows.Forms.Panel
+    Friend WithEvents WindowDockingArea1 As Infragistics.Win.UltraWinDock.WindowDockingArea
+    Friend WithEvents DockableWindow1 As Infragistics.Win.UltraWinDock.DockableWindow
+    Friend WithEvents DockableWindow3 As Infragistics.Win.UltraWinDock.DockableWindow
+    Friend WithEvents toolBarMgr As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents EntityPanel As System.Windows.Forms.Panel
+    Friend WithEvents lstEntities As ETScript4.clsListView
+    Friend WithEvents _EntityPanel_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents EntityListToolBarMgr As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents _EntityPanel_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _EntityPanel_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _EntityPanel_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents WindowDockingArea2 As Infragistics.Win.UltraWinDock.WindowDockingArea
+    Friend WithEvents DockableWindow2 As Infragistics.Win.UltraWinDock.DockableWindow
+    Friend WithEvents DockableWindow4 As Infragistics.Win.UltraWinDock.DockableWindow
+    Friend WithEvents colScriptname As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colTargetname As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colClassname As System.Windows.Forms.ColumnHeader
+
+End Class
