@@ -135,7 +135,7 @@ Public Class frmAutoBackupManager
 							File.Delete(filePath)
 							RefreshList()
 							' Runs after the list refresh; the map folder is removed only once no
-							' *.script files remain in it.
+							' *.bak files remain in it.
 							CheckDeleteFolder()
 						End If
 					End If
@@ -167,7 +167,7 @@ Public Class frmAutoBackupManager
 	Private Sub CheckDeleteFolder()
 		Dim MapName As String = Me.cboMap.SelectedItem.ToString()
 		If MapName <> String.Empty AndAlso IO.Directory.Exists(AppDataPath & "\AutoBackup\" & MapName) Then
-			If New IO.DirectoryInfo(AppDataPath & "\AutoBackup\" & MapName).GetFiles("*.script").Count = 0 Then
+			If New IO.DirectoryInfo(AppDataPath & "\AutoBackup\" & MapName).GetFiles("*.bak").Count = 0 Then
 				Directory.Delete(AppDataPath & "\AutoBackup\" & MapName)
 			End If
 		End If

@@ -256,7 +256,7 @@ Partial Class frmDoc
         '
         'iml
         '
-        Me.iml.ImageStream = CType(resources.GetObject("iml.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        For i As Integer = 0 To 4 : Me.iml.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next
         Me.iml.TransparentColor = System.Drawing.Color.Transparent
         Me.iml.Images.SetKeyName(0, "listmembers_keyword.png")
         Me.iml.Images.SetKeyName(1, "listmembers_operator.png")

@@ -55,7 +55,7 @@ Partial Public Class frmMain
                 Do While Not selected Or Not DialogResult = DialogResult.OK
                     DialogResult = fb.ShowDialog
                     If DialogResult = DialogResult.OK Then
-                        If fb.SelectedPath.EndsWith("\etmain\maps") Then
+                        If fb.SelectedPath.EndsWith("\etmain\maps".Replace("\"c, Path.DirectorySeparatorChar)) Then
                             selected = True
                         Else
                             selected = False

@@ -558,9 +558,9 @@ Partial Public Class frmMain
             Dim currentBackups As New List(Of String)
             Dim bakNumbers As New List(Of Integer)
 
-            ' This count is taken before the new backup is written. The trim loop below therefore
-            ' lets a folder settle at maxBackups + 1 files, which is 51.
-            Dim numBaks As Integer = Directory.GetFiles(thisABDir, "*.bak").Length
+            ' This count includes the new backup written below, so the trim loop keeps at most
+            ' maxBackups files.
+            Dim numBaks As Integer = Directory.GetFiles(thisABDir, "*.bak").Length + 1
 
             Dim numToTake As Integer = 1
 

@@ -185,7 +185,7 @@ Public Class frmOptions
             If fbd.ShowDialog() = DialogResult.OK Then
 
                 ' Checks if the selected path is actually the 'etmain\maps' directory
-                If fbd.SelectedPath.EndsWith("\etmain\maps") Then
+                If fbd.SelectedPath.EndsWith("\etmain\maps".Replace("\"c, IO.Path.DirectorySeparatorChar)) Then
                     txtWolfPath.Text = fbd.SelectedPath
                     If txtWolfPath.Text.EndsWith("\") Or txtWolfPath.Text.EndsWith("/") Then txtWolfPath.Text = txtWolfPath.Text.Substring(0, txtWolfPath.Text.Length - 1)
                     ' An empty scripts path is seeded with the maps folder. A path the user

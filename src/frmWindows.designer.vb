@@ -90,7 +90,7 @@ Partial Class frmWindows
         '
         'iml
         '
-        Me.iml.ImageStream = CType(resources.GetObject("iml.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.iml.Images.Add(New System.Drawing.Bitmap(16, 16))
         Me.iml.TransparentColor = System.Drawing.Color.Transparent
         Me.iml.Images.SetKeyName(0, "window.png")
         '

@@ -1,0 +1,1 @@
+' Stand-in for the Infragistics Windows Forms controls: placeholder
