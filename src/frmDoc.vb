@@ -517,6 +517,113 @@ Public Class frmDoc
         End Try
     End Sub
 
+    Private Sub RTB_NeedCodeCompletion(ByVal sender As Object, ByVal e As CodeCompletionArgs)
+        Dim pt As Point = RTB.Position
+        Dim ln As String = RTB.Lines(pt.Y)
+        ' The word at the caret runs on to the next space or tab; with white space on both sides
+        ' of the caret there is none.
+        Dim inWord As Boolean = pt.X > 0 AndAlso Not Char.IsWhiteSpace(ln(pt.X - 1))
+        Dim x As Integer = ln.IndexOfAny(New Char() {" "c, ControlChars.Tab}, pt.X)
+        If x < 0 Then x = ln.Length
+        Dim word As String = String.Empty
+        If inWord OrElse x > pt.X Then word = GetCurrentWord(New Point(x, pt.Y))
+
+        ' The parameter the caret is in (or before); -1 is the keyword itself. Some keywords are
+        ' two words long, e.g. "wait random".
+        Dim parm As Integer = GetCurrentParameterIndex(pt)
+        If inWord Then parm -= 1
+        Dim kw As clsKeyword = GetKeyWord(GetFirstWord(pt))
+        Dim toks() As String = ln.Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
+        If toks.Length > 1 AndAlso GetKeyWord(toks(0) & " " & toks(1)) IsNot Nothing Then
+            kw = GetKeyWord(toks(0) & " " & toks(1))
+            parm -= 1
+        End If
+
+        If e.CompletionType = CodeCompletionType.ParameterInfo Then
+            If kw Is Nothing Then Exit Sub
+            Dim parms As List(Of clsParameter) = GetParameters(kw)
+            Dim cur As clsParameter = Nothing
+            If parm >= 0 AndAlso parm < parms.Count Then cur = parms(parm)
+            e.Provider = New CodeCompletionHint With {.Text = "<b>" & kw.Name & "</b> " & GetParameterDisplayList(parms, cur) & "<p>" & kw.Description & "</p>"}
+            e.NeedShow = True
+            Exit Sub
+        End If
+
+        ' The members that fit the place of the caret: accum operators after "accum N" or
+        ' "globalaccum N"; events where an event name stands (in a class, outside its events or on
+        ' an event's first line); else keywords and the BSP's script and target names.
+        Dim members As IListMembers = New ListMembers
+        members.Images = iml
+        Dim cls As clsClass = GetCurrentClass(pt)
+        Dim ev As clsClassEvent = GetCurrentEvent(pt, cls)
+        If kw IsNot Nothing AndAlso (kw.Name = "accum" OrElse kw.Name = "globalaccum") AndAlso parm = 1 Then
+            For Each op As clsOperator In Operators
+                If op.UseAccumPreString <> String.Empty Then AddListMember(members, op.Name, GetOperatorDescription(op), 1)
+            Next
+        ElseIf cls IsNot Nothing AndAlso pt.Y > cls.StartLine AndAlso (ev Is Nothing OrElse pt.Y = ev.StartLine) Then
+            For Each evt As clsEvent In EventsList
+                AddListMember(members, evt.Name, GetEventDescription(evt), 2)
+            Next
+        Else
+            For Each k As clsKeyword In KeyWords
+                AddListMember(members, k.Name, GetKeywordDescription(k), 0)
+            Next
+            For Each ent As clsEntity In Entities
+                AddListMember(members, ent.ScriptName, GetScriptnameDescription(ent), 3)
+                AddListMember(members, ent.TargetName, GetTargetnameDescription(ent), 4)
+            Next
+        End If
+
+        If e.CompletionType = CodeCompletionType.QuickInfo Then
+            ' The member of this place first ("trigger" is a keyword and an event), then any kind.
+            Dim s As String = Nothing
+            For i As Integer = 0 To members.Count - 1
+                If members(i).Name = word Then s = members(i).Description
+            Next
+            If s Is Nothing AndAlso word <> String.Empty Then
+                If GetKeyWord(word) IsNot Nothing Then
+                    s = GetKeywordDescription(GetKeyWord(word))
+                ElseIf GetOperator(word) IsNot Nothing Then
+                    s = GetOperatorDescription(GetOperator(word))
+                ElseIf GetEvent(word) IsNot Nothing Then
+                    s = GetEventDescription(GetEvent(word))
+                ElseIf GetScriptname(word) IsNot Nothing Then
+                    s = GetScriptnameDescription(GetScriptname(word))
+                ElseIf GetTargetname(word) IsNot Nothing Then
+                    s = GetTargetnameDescription(GetTargetname(word))
+                End If
+            End If
+            e.Provider = New CodeCompletionHint With {.Text = s}
+            e.NeedShow = s IsNot Nothing
+            Exit Sub
+        End If
+
+        ' Complete Word puts a member that alone fits the word in its place; otherwise, and for
+        ' List Members, the list is shown with the nearest member selected.
+        Dim idx As Integer
+        If FindMember(word, members, idx) AndAlso e.CompletionType = CodeCompletionType.CompleteWord Then
+            RTB.Selection.SelectionStart = RTB.Source.TextPointToAbsolutePosition(New Point(x - word.Length, pt.Y))
+            RTB.Selection.SelectionLength = word.Length
+            RTB.Selection.SelectedText = members(idx).Name
+        Else
+            e.Provider = members
+            e.SelIndex = idx
+            e.NeedShow = True
+        End If
+    End Sub
+    Private Sub AddListMember(ByVal members As IListMembers, ByVal name As String, ByVal descr As String, ByVal img As Integer)
+        ' Empty names and names already listed (an entity's scriptname is often its targetname)
+        ' are skipped.
+        If name = String.Empty Then Exit Sub
+        For i As Integer = 0 To members.Count - 1
+            If members(i).Name = name Then Exit Sub
+        Next
+        Dim m As IListMember = members.AddMember()
+        m.Name = name
+        m.Description = descr
+        m.ImageIndex = img
+    End Sub
+
     Public Function GetCurrentParameterIndex(ByVal p As Point) As Integer
         Dim ln As String = RTB.Lines(p.Y)
         ln = ln.Substring(0, p.X)
@@ -722,7 +829,9 @@ Public Class frmDoc
         Dim comparer As MemberItemComparer = New MemberItemComparer
         list.Sort(comparer)
         If comparer.FindPartial(list, name, idx) Then
-            Return idx = list.Count - 1 OrElse Not comparer.PartialCompare(name, list(idx + 1)) = 0
+            Dim unique As Boolean = idx = list.Count - 1 OrElse Not comparer.PartialCompare(name, list(idx + 1)) = 0
+            idx = list(idx).Index
+            Return unique
         End If
 
         ' If there is no full match, the name is shortened one character at a time until a prefix
