@@ -298,9 +298,7 @@ Partial Public Class frmMain
                         ' index comes from doc.Classes but is compared with the combo's item
                         ' count, so the two lists must stay in the same order and length.
                         If index < doc.cboClasses.Items.Count - 1 Then
-                            ' Stepping relative to SelectedIndex assumes the combo already shows
-                            ' the class under the caret.
-                            doc.cboClasses.SelectedIndex += 1
+                            doc.cboClasses.SelectedIndex = index + 1
                         Else
                             doc.cboClasses.SelectedIndex = 0
                         End If
@@ -319,7 +317,7 @@ Partial Public Class frmMain
                         Dim index As Integer = doc.Classes.IndexOf(c)
                         ' This wraps the other way: from the first class it goes to the last.
                         If index > 0 Then
-                            doc.cboClasses.SelectedIndex -= 1
+                            doc.cboClasses.SelectedIndex = index - 1
                         Else
                             doc.cboClasses.SelectedIndex = doc.cboClasses.Items.Count - 1
                         End If
@@ -335,6 +333,7 @@ Partial Public Class frmMain
                     Dim c As clsClass = doc.GetCurrentClass(doc.RTB.Position)
                     If c IsNot Nothing Then
                         ev = doc.GetCurrentEvent(doc.RTB.Position, c)
+                        doc.UpdateEventList(c)
                     End If
                     If ev IsNot Nothing Then
                         ' The event's index in c.Events is compared with the event combo's count,
@@ -343,7 +342,7 @@ Partial Public Class frmMain
                         ' From the last event it wraps to the first. With four events and the
                         ' caret in index 3, SelectedIndex becomes 0.
                         If index < doc.cboEvents.Items.Count() - 1 Then
-                            doc.cboEvents.SelectedIndex += 1
+                            doc.cboEvents.SelectedIndex = index + 1
                         Else
                             doc.cboEvents.SelectedIndex = 0
                         End If
@@ -359,12 +358,13 @@ Partial Public Class frmMain
                     Dim c As clsClass = doc.GetCurrentClass(doc.RTB.Position)
                     If c IsNot Nothing Then
                         ev = doc.GetCurrentEvent(doc.RTB.Position, c)
+                        doc.UpdateEventList(c)
                     End If
                     If ev IsNot Nothing Then
                         Dim index As Integer = c.Events.IndexOf(ev)
                         ' From the first event it wraps to the last.
                         If index > 0 Then
-                            doc.cboEvents.SelectedIndex -= 1
+                            doc.cboEvents.SelectedIndex = index - 1
                         Else
                             doc.cboEvents.SelectedIndex = doc.cboEvents.Items.Count() - 1
                         End If

@@ -173,8 +173,8 @@ Namespace Infragistics.Win
         End Sub
 
         Public Sub AddRange(items As T())
-            For Each item In items
-                Add(item)
+            For Each x In items
+                Add(x)
             Next
         End Sub
 
