@@ -111,4 +111,10 @@ Friend Module UI
         File.WriteAllText(p, text)
         Return p
     End Function
+    ''' <summary>Clicks a tool of the main window's menus and tool bars.</summary>
+    Public Sub Click(ByVal key As String)
+        Dim frm = Main()
+        Raise(frm, "ToolBarsManager_ToolClick", frm.toolBarMgr, New Infragistics.Win.UltraWinToolbars.ToolClickEventArgs(frm.toolBarMgr.Tools(key)))
+        Pump()
+    End Sub
 End Module
