@@ -574,6 +574,15 @@ Namespace Infragistics.Win.UltraWinToolbars
                     If bar.IsMainMenuBar AndAlso HostForm IsNot Nothing Then HostForm.MainMenuStrip = DirectCast(strip, MenuStrip)
                 Next
             End If
+            ' A tool with a shortcut that no bar or menu shows still answers the shortcut, through a hidden menu item.
+            If HostForm IsNot Nothing AndAlso HostForm.MainMenuStrip IsNot Nothing Then
+                For Each tool In Tools.Where(Function(t) t.SharedProps.Shortcut <> Shortcut.None AndAlso t.Items.Count = 0).ToList()
+                    Dim t = tool
+                    Dim hidden As New ToolStripMenuItem With {.ShortcutKeys = CType(t.SharedProps.Shortcut, Keys), .Available = False}
+                    AddHandler hidden.Click, Sub() If t.SharedProps.Enabled Then t.OnClick()
+                    HostForm.MainMenuStrip.Items.Add(hidden)
+                Next
+            End If
             For Each dockArea In DockAreas
                 dockArea.Relayout()
             Next

@@ -99,7 +99,7 @@ Namespace QWhale.Editor
             _main.Controls.Add(_gutter)
             _ccBox.Visible = False
             _hint.Visible = False
-            _hint.AutoSize = True
+            _hint.AutoSize = False
             _hint.BackColor = SystemColors.Info
             _hint.ForeColor = SystemColors.InfoText
             _hint.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
@@ -690,8 +690,10 @@ Namespace QWhale.Editor
                 If txt = String.Empty Then Return
                 _hint.Text = txt
                 _hint.Tag = Position.Y
-                _hint.MaximumSize = New Size(Math.Max(200, Width - 20), 0)
-                _hint.Location = FitIn(pt, _hint.PreferredSize)
+                ' Measured here: Mono's label leaves wrapped lines out of its preferred height.
+                Dim sz As Size = TextRenderer.MeasureText(txt, _hint.Font, New Size(Math.Max(200, Width - 20) - 8, 0), TextFormatFlags.WordBreak)
+                _hint.Size = sz + New Size(8, 8)
+                _hint.Location = FitIn(pt, _hint.Size)
                 _hint.Visible = True
                 _hint.BringToFront()
             End If
