@@ -53,7 +53,7 @@ Namespace QWhale.Editor
         Private ReadOnly _scrolling As New Scrolling
         Private ReadOnly _keyList As KeyList
         Private ReadOnly _ccBox As New CodeCompletionBox
-        Private ReadOnly _hint As New Label
+        Private ReadOnly _hint As New RichTextBox With {.ReadOnly = True, .ScrollBars = RichTextBoxScrollBars.None, .TabStop = False}
         Private ReadOnly _scrollTimer As New Timer With {.Interval = 200}
         Private _lexer As ILexer
         Private _selStart As Integer
@@ -99,11 +99,9 @@ Namespace QWhale.Editor
             _main.Controls.Add(_gutter)
             _ccBox.Visible = False
             _hint.Visible = False
-            _hint.AutoSize = False
             _hint.BackColor = SystemColors.Info
             _hint.ForeColor = SystemColors.InfoText
             _hint.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-            _hint.Padding = New Padding(2)
             Controls.Add(_ccBox)
             Controls.Add(_hint)
             Controls.Add(_main)
@@ -688,22 +686,46 @@ Namespace QWhale.Editor
             ElseIf TypeOf e.Provider Is CodeCompletionHint Then
                 Dim txt As String = HintText(CType(e.Provider, CodeCompletionHint).Text)
                 If txt = String.Empty Then Return
-                _hint.Text = txt
+                FillHint(txt)
                 _hint.Tag = Position.Y
-                ' Measured here: Mono's label leaves wrapped lines out of its preferred height.
-                Dim sz As Size = TextRenderer.MeasureText(txt, _hint.Font, New Size(Math.Max(200, Width - 20) - 8, 0), TextFormatFlags.WordBreak)
-                _hint.Size = sz + New Size(8, 8)
+                Dim sz As Size = TextRenderer.MeasureText(_hint.Text, New Font(_hint.Font, FontStyle.Bold), New Size(Math.Max(200, Width - 20) - 8, 0), TextFormatFlags.WordBreak)
+                _hint.Size = sz + New Size(12, 12)
                 _hint.Location = FitIn(pt, _hint.Size)
                 _hint.Visible = True
                 _hint.BringToFront()
             End If
         End Sub
 
-        ''' <summary>The hint's markup made plain: a paragraph becomes a new line, other tags are dropped.</summary>
+        ''' <summary>Shows the hint in the hint box, the text between b tags in bold.</summary>
+        Private Sub FillHint(ByVal txt As String)
+            Dim plain As New System.Text.StringBuilder
+            Dim bold As New List(Of Point)
+            For Each part As String In System.Text.RegularExpressions.Regex.Split(txt, "(</?b>)")
+                If part = "<b>" Then
+                    bold.Add(New Point(plain.Length, -1))
+                ElseIf part = "</b>" AndAlso bold.Count > 0 Then
+                    bold(bold.Count - 1) = New Point(bold(bold.Count - 1).X, plain.Length)
+                ElseIf part <> "</b>" Then
+                    plain.Append(part.Replace(vbCrLf, vbLf))
+                End If
+            Next
+            _hint.Text = plain.ToString
+            _hint.SelectAll()
+            _hint.SelectionFont = Font
+            For Each r As Point In bold
+                _hint.Select(r.X, If(r.Y < 0, plain.Length, r.Y) - r.X)
+                _hint.SelectionFont = New Font(Font, FontStyle.Bold)
+            Next
+            _hint.Select(0, 0)
+        End Sub
+
+        ''' <summary>The hint's markup made plain but for bold: a paragraph becomes a new line, b tags
+        ''' are kept (lower case), other tags are dropped.</summary>
         Private Shared Function HintText(ByVal s As String) As String
             If s Is Nothing Then Return String.Empty
             s = System.Text.RegularExpressions.Regex.Replace(s, "<\s*/?\s*(p|br)\s*/?>", vbCrLf, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-            s = System.Text.RegularExpressions.Regex.Replace(s, "<[^>]*>", "")
+            s = System.Text.RegularExpressions.Regex.Replace(s, "<\s*(/?)\s*b\s*>", "<$1b>", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            s = System.Text.RegularExpressions.Regex.Replace(s, "<(?!/?b>)[^>]*>", "")
             s = s.Replace("&lt;", "<").Replace("&gt;", ">").Replace("&amp;", "&")
             While s.Contains(vbCrLf & vbCrLf)
                 s = s.Replace(vbCrLf & vbCrLf, vbCrLf)
