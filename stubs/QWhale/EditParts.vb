@@ -85,9 +85,9 @@ Namespace QWhale.Editor
 
         ''' <summary>
         ''' Applies f to each line the selection touches (the caret's line when nothing is selected).
-        ''' A selection ending at the start of a line leaves that line out unless withEndLine.
+        ''' A selection ending at the start of a line leaves that line out.
         ''' </summary>
-        Private Sub TransformLines(ByVal f As Func(Of String, String), ByVal withEndLine As Boolean)
+        Private Sub TransformLines(ByVal f As Func(Of String, String))
             If _edit.ReadOnly Then Return
             Dim src As EditSource = _edit.Source
             Dim selStart As Integer = _edit.SelStart
@@ -95,7 +95,7 @@ Namespace QWhale.Editor
             Dim l1 As Integer = src.AbsolutePositionToTextPoint(selStart).Y
             Dim pe As Point = src.AbsolutePositionToTextPoint(selStart + selLen)
             Dim l2 As Integer = pe.Y
-            If Not withEndLine AndAlso l2 > l1 AndAlso pe.X = 0 Then l2 -= 1
+            If l2 > l1 AndAlso pe.X = 0 Then l2 -= 1
             Dim lines As New List(Of String)
             For i As Integer = l1 To l2
                 lines.Add(f(src.GetLine(i)))
@@ -121,7 +121,7 @@ Namespace QWhale.Editor
 
         Public Sub Indent()
             Dim ind As String = IndentText
-            TransformLines(Function(ln) ind & ln, False)
+            TransformLines(Function(ln) ind & ln)
         End Sub
 
         Public Sub UnIndent()
@@ -132,7 +132,7 @@ Namespace QWhale.Editor
                                    n += 1
                                End While
                                Return ln.Substring(n)
-                           End Function, False)
+                           End Function)
         End Sub
 
         ''' <summary>Runs of four spaces in the lines' indentation become tabs.</summary>
@@ -140,7 +140,7 @@ Namespace QWhale.Editor
             TransformLines(Function(ln)
                                Dim lead As String = _edit.LeadingWhiteSpace(ln)
                                Return lead.Replace("    ", ControlChars.Tab) & ln.Substring(lead.Length)
-                           End Function, False)
+                           End Function)
         End Sub
 
         ''' <summary>Tabs in the lines' indentation become four spaces.</summary>
@@ -148,7 +148,7 @@ Namespace QWhale.Editor
             TransformLines(Function(ln)
                                Dim lead As String = _edit.LeadingWhiteSpace(ln)
                                Return lead.Replace(ControlChars.Tab, "    ") & ln.Substring(lead.Length)
-                           End Function, False)
+                           End Function)
         End Sub
 
         Private ReadOnly Property LineComment As String
@@ -163,7 +163,7 @@ Namespace QWhale.Editor
         Public Sub CommentSelection()
             Dim lc As String = LineComment
             If lc = String.Empty Then Return
-            TransformLines(Function(ln) lc & ln, True)
+            TransformLines(Function(ln) lc & ln)
         End Sub
 
         ''' <summary>Takes the lexer's line comment off the start of each selected line that has one.</summary>
@@ -174,7 +174,7 @@ Namespace QWhale.Editor
                                Dim lead As String = _edit.LeadingWhiteSpace(ln)
                                If ln.Substring(lead.Length).StartsWith(lc) Then Return lead & ln.Substring(lead.Length + lc.Length)
                                Return ln
-                           End Function, True)
+                           End Function)
         End Sub
     End Class
 

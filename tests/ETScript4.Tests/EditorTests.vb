@@ -1,0 +1,268 @@
+Imports ETScript4
+Imports System.Drawing
+Imports QWhale.Common
+Imports QWhale.Editor.TextSource
+
+Public Class EditorTests
+
+    ''' <summary>A new document holding text (lines split by vbLf), the only one open.</summary>
+    Private Shared Function Doc(ByVal text As String) As frmDoc
+        UI.CloseDocs()
+        Dim d = UI.Main().NewFile()
+        d.RTB.Text = text
+        UI.Pump()
+        Return d
+    End Function
+
+    ''' <summary>Selects from (x1, y1) to (x2, y2).</summary>
+    Private Shared Sub SelectText(ByVal d As frmDoc, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        Dim a = d.RTB.Source.TextPointToAbsolutePosition(New Point(x1, y1))
+        d.RTB.Selection.SelectionStart = a
+        d.RTB.Selection.SelectionLength = d.RTB.Source.TextPointToAbsolutePosition(New Point(x2, y2)) - a
+    End Sub
+
+    ''' <summary>J9: Cut, Undo, Redo, Paste, Select All and Copy through the Edit menu, which
+    ''' enables Undo only once there is something to undo.</summary>
+    <Fact>
+    Public Sub EditCommands()
+        UI.Run(Sub()
+                   Dim d = Doc("wait 50" & vbLf & "trigger self go")
+                   Dim frm = UI.Main()
+                   Dim undo = frm.toolBarMgr.Tools("btnUndo")
+                   UI.Raise(frm, "ToolBarsManager_BeforeToolDropdown", frm.toolBarMgr, New Infragistics.Win.UltraWinToolbars.BeforeToolDropdownEventArgs(frm.toolBarMgr.Tools("mnuEdit")))
+                   Assert.False(undo.SharedProps.Enabled)
+                   SelectText(d, 5, 0, 7, 0)
+                   UI.Click("btnCut")
+                   Assert.Equal("wait " & vbLf & "trigger self go", d.RTB.Text)
+                   UI.Raise(frm, "ToolBarsManager_BeforeToolDropdown", frm.toolBarMgr, New Infragistics.Win.UltraWinToolbars.BeforeToolDropdownEventArgs(frm.toolBarMgr.Tools("mnuEdit")))
+                   Assert.True(undo.SharedProps.Enabled)
+                   UI.Click("btnUndo")
+                   Assert.Equal("wait 50" & vbLf & "trigger self go", d.RTB.Text)
+                   UI.Click("btnRedo")
+                   Assert.Equal("wait " & vbLf & "trigger self go", d.RTB.Text)
+                   d.RTB.Position = New Point(15, 1)
+                   UI.Click("btnPaste")
+                   Assert.Equal("wait " & vbLf & "trigger self go50", d.RTB.Text)
+                   UI.Click("btnSelectAll")
+                   Assert.Equal(d.RTB.Text.Length, d.RTB.Selection.SelectionLength)
+                   UI.Click("btnCopy")
+                   Assert.Equal("wait " & Environment.NewLine & "trigger self go50", Clipboard.GetText())
+               End Sub)
+    End Sub
+
+    ''' <summary>J10: the Find/Replace dialog finds the next match (wrapping), replaces one and
+    ''' replaces all; Go To moves the caret to a line and refuses a line outside the text.</summary>
+    <Fact>
+    Public Sub FindReplaceAndGoTo()
+        UI.Run(Sub()
+                   Dim d = Doc("wait 50" & vbLf & "WAIT 60" & vbLf & "wait 70")
+                   d.RTB.Position = New Point(0, 1)
+                   UI.Click("btnFindReplace")
+                   Dim dlg = Application.OpenForms.Cast(Of Form)().First(Function(f) f.Text = "Find and Replace")
+                   Dim boxes = dlg.Controls.OfType(Of TextBox)().ToList()
+                   Dim btn = Function(t As String) dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = t)
+                   boxes(0).Text = "wait"
+                   boxes(1).Text = "delay"
+                   btn("Find Next").PerformClick()
+                   Assert.Equal(New Point(4, 1), d.RTB.Position)
+                   btn("Replace").PerformClick()
+                   Assert.Equal("wait 50" & vbLf & "delay 60" & vbLf & "wait 70", d.RTB.Text)
+                   Assert.Equal(New Point(4, 2), d.RTB.Position)
+                   btn("Find Next").PerformClick()
+                   Assert.Equal(New Point(4, 0), d.RTB.Position)
+                   btn("Replace All").PerformClick()
+                   Assert.Equal("delay 50" & vbLf & "delay 60" & vbLf & "delay 70", d.RTB.Text)
+                   btn("Close").PerformClick()
+
+                   Dim refused As String = Nothing
+                   UI.Answer(Sub(f)
+                                 Dim box = f.Controls.OfType(Of TextBox)().First()
+                                 Dim ok = f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK")
+                                 box.Text = "4"
+                                 ok.PerformClick()
+                                 refused = If(f.Visible, "stayed", "closed")
+                                 box.Text = "2"
+                                 ok.PerformClick()
+                             End Sub)
+                   UI.Click("btnGoTo")
+                   Assert.Equal("stayed", refused)
+                   Assert.Equal(New Point(0, 1), d.RTB.Position)
+               End Sub)
+    End Sub
+
+    ''' <summary>J11: Insert Map Name, Insert Date and Insert Comment (frmAddComment: each line
+    ''' behind "// "; Cancel inserts nothing) at the caret.</summary>
+    <Fact>
+    Public Sub InsertMapNameDateAndComment()
+        UI.Run(Sub()
+                   Dim d = Doc("}")
+                   UI.Click("btnInsertMapname")
+                   Assert.Equal(d.MapName & "}", d.RTB.Text)
+                   d.RTB.Text = "}"
+                   UI.Click("btnInsertDate")
+                   Assert.Equal(Now.Date.ToString & "}", d.RTB.Text)
+                   d.RTB.Text = "}"
+                   UI.Answer(Sub(f)
+                                 CType(f, frmAddComment).txtComment.Text = "first" & vbCrLf & "second"
+                                 CType(f, frmAddComment).btnOK.PerformClick()
+                             End Sub)
+                   UI.Click("btnInsertComment")
+                   Assert.Equal("// first" & vbLf & "// second" & vbLf & "}", d.RTB.Text)
+                   UI.Answer(Sub(f)
+                                 CType(f, frmAddComment).txtComment.Text = "third"
+                                 CType(f, frmAddComment).btnCancel.PerformClick()
+                             End Sub)
+                   UI.Click("btnInsertComment")
+                   Assert.Equal("// first" & vbLf & "// second" & vbLf & "}", d.RTB.Text)
+               End Sub)
+    End Sub
+
+    ''' <summary>J12 format: Format Document indents each line by its brace depth (tabs), a
+    ''' closing brace lining up with its opening line, braces in comments and strings not
+    ''' counted; Format Selection re-indents only the selected lines, with spaces under UseSpaces.</summary>
+    <Fact>
+    Public Sub FormatDocumentAndSelection()
+        UI.Run(Sub()
+                   Dim useSpaces = Global.ETScript4.My.MySettings.Default.UseSpaces
+                   Try
+                       Dim d = Doc("game_manager" & vbLf & "  {" & vbLf & "spawn {" & vbLf & "wait 5 // }" & vbLf & "print ""}""" & vbLf & "}" & vbLf & "  }")
+                       Global.ETScript4.My.MySettings.Default.UseSpaces = False
+                       UI.Click("btnFormatDoc")
+                       Dim t = vbTab
+                       Assert.Equal("game_manager" & vbLf & "{" & vbLf & t & "spawn {" & vbLf & t & t & "wait 5 // }" & vbLf & t & t & "print ""}""" & vbLf & t & "}" & vbLf & "}", d.RTB.Text)
+                       Global.ETScript4.My.MySettings.Default.UseSpaces = True
+                       SelectText(d, 2, 3, 1, 4)
+                       UI.Click("btnFormatSel")
+                       Assert.Equal("game_manager" & vbLf & "{" & vbLf & t & "spawn {" & vbLf & "        wait 5 // }" & vbLf & "        print ""}""" & vbLf & t & "}" & vbLf & "}", d.RTB.Text)
+                   Finally
+                       Global.ETScript4.My.MySettings.Default.UseSpaces = useSpaces
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>J12 line commands: comment / uncomment (the selection still covering the same
+    ''' lines), indent / unindent, untabify / tabify, lowercase, and the whitespace and word wrap
+    ''' toggles that go round through SyntaxSettings.</summary>
+    <Fact>
+    Public Sub LineCommands()
+        UI.Run(Sub()
+                   Dim d = Doc("a" & vbLf & "b" & vbLf & "c")
+                   SelectText(d, 0, 0, 0, 2)
+                   UI.Click("btnComment")
+                   Assert.Equal("//a" & vbLf & "//b" & vbLf & "c", d.RTB.Text)
+                   Assert.Equal("//a" & vbLf & "//b" & vbLf, d.RTB.Selection.SelectedText)
+                   UI.Click("btnUncomment")
+                   Assert.Equal("a" & vbLf & "b" & vbLf & "c", d.RTB.Text)
+                   Assert.Equal("a" & vbLf & "b" & vbLf, d.RTB.Selection.SelectedText)
+
+                   SelectText(d, 0, 1, 1, 2)
+                   UI.Click("btnIndent")
+                   UI.Click("btnIndent")
+                   Dim ind = If(Global.ETScript4.My.MySettings.Default.UseSpaces, "    ", vbTab)
+                   Assert.Equal("a" & vbLf & ind & ind & "b" & vbLf & ind & ind & "c", d.RTB.Text)
+                   UI.Click("btnUnindent")
+                   Assert.Equal("a" & vbLf & ind & "b" & vbLf & ind & "c", d.RTB.Text)
+                   d.RTB.Text = vbTab & "B" & vbLf & "    C"
+                   UI.Click("btnSelectAll")
+                   UI.Click("btnUntabifySel")
+                   Assert.Equal("    B" & vbLf & "    C", d.RTB.Text)
+                   UI.Click("btnTabifySel")
+                   Assert.Equal(vbTab & "B" & vbLf & vbTab & "C", d.RTB.Text)
+                   UI.Click("btnConvertToLowercase")
+                   Assert.Equal(vbTab & "b" & vbLf & vbTab & "c", d.RTB.Text)
+
+                   Dim ss As New QWhale.Editor.Dialogs.SyntaxSettings()
+                   UI.Click("btnViewWhitespace")
+                   UI.Click("btnWordwrap")
+                   ss.LoadFromEdit(d.RTB)
+                   Assert.True(ss.WhiteSpaceVisible AndAlso ss.WordWrap)
+                   UI.Click("btnViewWhitespace")
+                   ss.LoadFromEdit(d.RTB)
+                   Assert.False(ss.WhiteSpaceVisible)
+                   Assert.True(ss.WordWrap)
+                   Assert.Equal(vbTab & "b" & vbLf & vbTab & "c", d.RTB.Text)
+               End Sub)
+    End Sub
+
+    ''' <summary>J13: bookmarks toggled from the menu and the gutter, next / previous wrapping
+    ''' around, written to the .bms on save and read back on open (its comment and malformed
+    ''' lines skipped), and cleared.</summary>
+    <Fact>
+    Public Sub BookmarksSavedAndRestored()
+        UI.Run(Sub()
+                   UI.CloseDocs()
+                   Dim p = UI.Script("hB_bm.script", "a" & vbCrLf & "b" & vbCrLf & "c" & vbCrLf & "d" & vbCrLf & "e")
+                   Dim frm = UI.Main()
+                   Dim d = frm.OpenFile(p)
+                   d.RTB.Position = New Point(1, 1)
+                   UI.Click("btnToggleBM")
+                   d.RTB.Position = New Point(0, 3)
+                   UI.Raise(d, "RTB_GutterDblClick", d.RTB, EventArgs.Empty)
+                   d.RTB.Position = New Point(0, 2)
+                   UI.Click("btnToggleBM")
+                   UI.Click("btnToggleBM")
+                   d.RTB.Position = New Point(0, 4)
+                   UI.Click("btnNextBM")
+                   Assert.Equal(1, d.RTB.Position.Y)
+                   UI.Click("btnPrevBM")
+                   Assert.Equal(3, d.RTB.Position.Y)
+                   UI.Click("btnSave")
+                   Dim bms = Path.ChangeExtension(p, "bms")
+                   Assert.Equal({"// Bookmarks for ETScript", "1,1", "0,3"}, File.ReadAllLines(bms))
+
+                   UI.CloseDocs()
+                   File.AppendAllText(bms, vbLf & "x,2" & vbLf & "0,2,3" & vbLf & "-1,2" & vbLf & "// 0,4")
+                   d = frm.OpenFile(p)
+                   Assert.Equal({New Point(1, 1), New Point(0, 3)}, d.RTB.Source.BookMarks.Select(Function(b) b.Position).ToArray())
+                   UI.Click("btnClearAllBM")
+                   Assert.Equal(0, d.RTB.Source.BookMarks.Count)
+                   UI.CloseDocs()
+                   File.Delete(p)
+                   File.Delete(bms)
+               End Sub)
+    End Sub
+
+    ''' <summary>J14: once the text has changed, outlining holds a level-0 range for each class
+    ''' and a level-1 range for each event; Toggle collapses the range at the caret, Collapse All
+    ''' and Expand All all of them.</summary>
+    <Fact>
+    Public Sub OutliningOfClassesAndEvents()
+        UI.Run(Sub()
+                   Dim d = Doc("game_manager" & vbLf & "{" & vbLf & "spawn" & vbLf & "{" & vbLf & "wait 5" & vbLf & "}" & vbLf & "}" & vbLf & "door" & vbLf & "{" & vbLf & "trigger open" & vbLf & "{" & vbLf & "}" & vbLf & "}")
+                   UI.Pump(800)
+                   Dim all As New List(Of IRange)
+                   For y = 0 To d.RTB.Lines.Count - 1
+                       d.RTB.Outlining.GetOutlineRanges(all, New Point(0, y))
+                   Next
+                   Dim rs = all.Distinct().Cast(Of OutlineRange)().OrderBy(Function(r) r.StartPoint.Y).ToList()
+                   Assert.Equal({"0:0-6:game_manager ...", "1:2-5:spawn ...", "0:7-12:door ...", "1:9-11:trigger open ..."},
+                                rs.Select(Function(r) r.Level & ":" & r.StartPoint.Y & "-" & r.EndPoint.Y & ":" & r.Text).ToArray())
+                   Assert.Equal(New Point(1, 12), rs(2).EndPoint)
+                   d.RTB.Position = New Point(0, 4)
+                   UI.Click("btnToggleOutlining")
+                   Assert.Equal({False, True, False, False}, rs.Select(Function(r) r.Collapsed).ToArray())
+                   UI.Click("btnCollapseAllOutlining")
+                   Assert.True(rs.All(Function(r) r.Collapsed))
+                   UI.Click("btnExpandAllOutlining")
+                   Assert.True(rs.All(Function(r) Not r.Collapsed))
+               End Sub)
+    End Sub
+
+    ''' <summary>J22: Bracket Count marks a third opening level and a closing brace too many (and
+    ''' those after it) on their braces; braces in comments and strings are not counted; a run
+    ''' on mended text clears the marks.</summary>
+    <Fact>
+    Public Sub BracketCountMarksTooManyBraces()
+        UI.Run(Sub()
+                   Dim d = Doc("a {" & vbLf & "b {" & vbLf & "wait 5 // {" & vbLf & "print ""{""" & vbLf & "  c {" & vbLf & "}" & vbLf & "}" & vbLf & "}" & vbLf & " }" & vbLf & "}")
+                   UI.Click("btnBracketCount")
+                   Dim errs = d.VbParser1.SyntaxTree.Root.Errors
+                   Assert.Equal({"4,4:Too many opening braces found.", "1,8:Too many closing braces found.", "0,9:Too many closing braces found."},
+                                errs.Select(Function(e) e.Range.StartPoint.X & "," & e.Range.StartPoint.Y & ":" & e.Description).ToArray())
+                   Assert.Equal(New Point(5, 4), errs(0).Range.EndPoint)
+                   d.RTB.Text = "a {" & vbLf & "}"
+                   UI.Click("btnBracketCount")
+                   Assert.Empty(d.VbParser1.SyntaxTree.Root.Errors)
+               End Sub)
+    End Sub
+End Class
