@@ -265,4 +265,83 @@ Public Class EditorTests
                    Assert.Empty(d.VbParser1.SyntaxTree.Root.Errors)
                End Sub)
     End Sub
+
+    ''' <summary>J26: the Options dialog loads the saved settings; Apply saves them and applies them
+    ''' to the open document (line numbers, indenting with spaces, custom colours reaching the
+    ''' scheme's styles by index); a Default button and OK do the same on closing; the date example
+    ''' follows the format; Reset Template writes the built-in template.</summary>
+    <Fact>
+    Public Sub OptionsLoadSaveAndApply()
+        UI.Run(Sub()
+                   Dim st = Global.ETScript4.My.MySettings.Default
+                   Dim d = Doc("a")
+                   Dim tpl = AppDataPath & "\template.txt"
+                   Dim oldTpl = If(File.Exists(tpl), File.ReadAllText(tpl), Nothing)
+                   Try
+                       st.UseSpaces = False
+                       st.kwForeColor = Color.Red
+                       st.Save()
+                       UI.Click("btnOptions")
+                       Dim o = Global.ETScript4.My.MyProject.Forms.frmOptions
+                       Assert.False(o.chkUseSpaces.Checked)
+                       Assert.Equal(Color.Red, o.kwForeColor.Color)
+                       o.cboDateFormat.Text = "yyyy"
+                       Assert.Equal("Example: " & Date.Today.Year, o.lblDateFormatExample.Text)
+                       o.btnResetTemplate.PerformClick()
+                       Assert.Equal(Global.ETScript4.My.Resources.def_template, File.ReadAllText(tpl))
+                       o.chkLineNumbers.Checked = False
+                       o.chkUseSpaces.Checked = True
+                       o.chkUseCustomScheme.Checked = True
+                       o.comForeColor.Color = Color.Lime
+                       o.strBackColor.Color = Color.Olive
+                       o.btnApply.PerformClick()
+                       Dim styles = d.VbParser1.Scheme.Styles
+                       Assert.Equal({Color.Red, Color.Lime, Color.Olive}, {styles(2).ForeColor, styles(6).ForeColor, styles(8).BackColor})
+                       Assert.Equal(QWhale.Editor.GutterOptions.None, d.RTB.Gutter.Options And QWhale.Editor.GutterOptions.PaintLineNumbers)
+                       UI.Click("btnIndent")
+                       Assert.Equal("    a", d.RTB.Text)
+                       Dim tabs = o.tabCtrl.Controls.OfType(Of TabControl)().First()
+                       tabs.SelectedTab = tabs.TabPages.Cast(Of TabPage)().First(Function(t) t.Contains(o.btnKwDefault))
+                       o.btnKwDefault.PerformClick()
+                       o.chkLineNumbers.Checked = True
+                       o.btnOK.PerformClick()
+                       Assert.Equal(Color.Blue, styles(2).ForeColor)
+                       Assert.Equal(QWhale.Editor.GutterOptions.PaintLineNumbers, d.RTB.Gutter.Options And QWhale.Editor.GutterOptions.PaintLineNumbers)
+                       st.Reload()
+                       Assert.Equal("yyyy", st.DateFormat)
+                   Finally
+                       st.UseCustomScheme = False
+                       st.DateFormat = ""
+                       st.comForeColor = Color.Green
+                       st.strBackColor = Color.Transparent
+                       st.Save()
+                       If oldTpl Is Nothing Then File.Delete(tpl) Else File.WriteAllText(tpl, oldTpl)
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>J26 settings store: a colour and a flag still at their defaults come back from
+    ''' Save and Reload with another setting changed (Mono writes them empty: Color.Empty, False).</summary>
+    <Fact>
+    Public Sub UntouchedDefaultsSurviveSave()
+        UI.Run(Sub()
+                   UI.Main()
+                   Dim exe = Reflection.Assembly.GetEntryAssembly().GetName().Name
+                   Dim cfg = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).First(Function(f) f.Contains(exe))
+                   Dim saved = File.ReadAllText(cfg)
+                   Dim st = Global.ETScript4.My.MySettings.Default
+                   Try
+                       File.Delete(cfg)
+                       st.Reload()
+                       st.WolfPath = UI.MapsDir
+                       st.Save()
+                       st.Reload()
+                       Assert.Equal(Color.Blue, st.kwForeColor)
+                       Assert.True(st.DrawLinenumbers)
+                   Finally
+                       File.WriteAllText(cfg, saved)
+                       st.Reload()
+                   End Try
+               End Sub)
+    End Sub
 End Class
