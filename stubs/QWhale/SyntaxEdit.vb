@@ -407,13 +407,18 @@ Namespace QWhale.Editor
         Private Sub SyncFromView()
             If _syncing OrElse _source Is Nothing OrElse _source.Updating Then Return
             Dim s As Integer = View.SelectionStart
-            Dim l As Integer = View.SelectionLength
+            Dim l As Integer = ViewSelectionLength()
             If s <> _selStart OrElse l <> _selLen Then
                 _selStart = Math.Min(s, _source.Text.Length)
                 _selLen = Math.Max(0, Math.Min(l, _source.Text.Length - _selStart))
                 OnSelectionMoved()
             End If
         End Sub
+
+        ''' <summary>Mono's RichTextBox counts each line break in SelectionLength twice; the selected text does not.</summary>
+        Private Function ViewSelectionLength() As Integer
+            Return EditSource.Normalize(View.SelectedText).Length
+        End Function
 
         Private Sub View_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
             SyncFromView()
@@ -422,7 +427,7 @@ Namespace QWhale.Editor
         Private Sub View_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
             If _syncing Then Return
             _selStart = View.SelectionStart
-            _selLen = View.SelectionLength
+            _selLen = ViewSelectionLength()
             _source.SetFromView(FromView(View.Text), Me)
         End Sub
 

@@ -219,6 +219,8 @@ Public Class EditorTests
                    UI.CloseDocs()
                    File.Delete(p)
                    File.Delete(bms)
+                   Dim bak = AppDataPath & "\AutoBackup\hB_bm"
+                   If Directory.Exists(bak) Then Directory.Delete(bak, True)
                End Sub)
     End Sub
 
