@@ -8,6 +8,7 @@ Imports ETScript4
 ''' </summary>
 Friend Module UI
     Private host As Control
+    Private uiThread As Thread
     Private ReadOnly ready As New ManualResetEvent(False)
 
     ''' <summary>The maps folder the settings point at: ...\etmain\maps under a temporary folder.</summary>
@@ -15,17 +16,18 @@ Friend Module UI
 
     Public Sub Run(ByVal action As Action)
         If host Is Nothing Then
-            Dim t As New Thread(Sub()
+            uiThread = New Thread(Sub()
                                     host = New Control()
                                     host.CreateControl()
                                     Dim h = host.Handle
                                     ready.Set()
                                     Application.Run()
                                 End Sub)
-            t.IsBackground = True
-            t.SetApartmentState(ApartmentState.STA)
-            t.Start()
+            uiThread.IsBackground = True
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.Start()
             ready.WaitOne()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf Quit
         End If
         Dim err As Exception = Nothing
         host.Invoke(New MethodInvoker(Sub()
@@ -36,6 +38,13 @@ Friend Module UI
                                           End Try
                                       End Sub))
         If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+
+    ''' <summary>Ends the UI thread's message loop as the runner exits, so that no window is
+    ''' painted while the runtime shuts down.</summary>
+    Private Sub Quit(ByVal sender As Object, ByVal e As EventArgs)
+        host.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+        uiThread.Join(5000)
     End Sub
 
     ''' <summary>The main window, shown once with settings that point at the test folders.</summary>
