@@ -803,6 +803,23 @@ Namespace QWhale.Editor
     Friend Class EditView
         Inherits RichTextBox
         Private ReadOnly _owner As SyntaxEdit
+
+        ''' <summary>Mono's text boxes take a font for kerned once a line measures narrower than its
+        ''' characters one by one (a "_" in Nimbus Mono does), and from then on count each tab twice in
+        ''' the x of the characters after it: clicks and the caret land wrong on indented lines.
+        ''' Here no font is taken for kerned.</summary>
+        Private Class NoKerningFonts
+            Inherits Hashtable
+            Public Overrides Sub Add(ByVal key As Object, ByVal value As Object)
+            End Sub
+        End Class
+
+        Shared Sub New()
+            Dim t As Type = GetType(RichTextBox).Assembly.GetType("System.Windows.Forms.Line")
+            Dim f As Reflection.FieldInfo = If(t Is Nothing, Nothing, t.GetField("kerning_fonts", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static))
+            If f IsNot Nothing Then f.SetValue(Nothing, New NoKerningFonts)
+        End Sub
+
         Public Sub New(ByVal owner As SyntaxEdit)
             _owner = owner
         End Sub
