@@ -37,6 +37,7 @@ Public Class frmSaveChanges
             li.Checked = True
             Me.list.Items.Add(li)
         Next
+        Me.btnSave.Enabled = Me.list.CheckedItems.Count > 0
 
         Me.DialogResult = Windows.Forms.DialogResult.None
 

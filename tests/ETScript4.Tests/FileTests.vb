@@ -196,9 +196,9 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J6: several changed documents go through frmSaveChanges: Cancel keeps them open;
-    ''' on Exit, Don't Save lets the program close with nothing written; Save saves only the
-    ''' checked ones and Close All then closes all.</summary>
+    ''' <summary>J6: several changed documents go through frmSaveChanges, all checked and ready to
+    ''' save: Cancel keeps them open; on Exit, Don't Save lets the program close with nothing
+    ''' written; Save saves only the checked ones and Close All then closes all.</summary>
     <Fact>
     Public Sub SeveralChangedDocumentsGoThroughSaveChanges()
         UI.Run(Sub()
@@ -208,8 +208,13 @@ Public Class FileTests
                    Dim da = frm.OpenFile(a), db = frm.OpenFile(b)
                    da.RTB.Text = "// one changed"
                    db.RTB.Text = "// two changed"
-                   UI.Answer(Sub(f) DirectCast(f, frmSaveChanges).btnCancel.PerformClick())
+                   Dim canSave = False
+                   UI.Answer(Sub(f)
+                                 canSave = DirectCast(f, frmSaveChanges).btnSave.Enabled
+                                 DirectCast(f, frmSaveChanges).btnCancel.PerformClick()
+                             End Sub)
                    UI.Click("btnCloseAll")
+                   Assert.True(canSave)
                    Assert.Equal(2, Docs(frm).Count)
 
                    Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
