@@ -381,8 +381,8 @@ Partial Public Class frmMain
             End If
         Next
 
-        ' Duplicates are removed using clsEntity's own equality.
-        Return (From entity In lstEntities Select entity Distinct).ToList
+        ' Duplicates (same class, scriptname and targetname) are removed with EventClassComparer.
+        Return Distinct(lstEntities).ToList
     End Function
 
     Public Sub LoadScriptNames(ByVal doc As frmDoc, ByVal filter As String, ByVal filterType As String)
