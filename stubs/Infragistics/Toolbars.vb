@@ -148,6 +148,8 @@ Namespace Infragistics.Win.UltraWinToolbars
                 Items.Add(label)
                 RefreshItem(label)
                 strip.Items.Add(label)
+                ' A width set for the tool includes its caption.
+                If TypeOf item Is FixedHost AndAlso (inst.InstanceProps.Width > 0 OrElse SharedProps.Width > 0) Then DirectCast(item, FixedHost).Shrink(label.GetPreferredSize(Size.Empty).Width)
             End If
             Items.Add(item)
             RefreshItem(item)
@@ -298,7 +300,7 @@ Namespace Infragistics.Win.UltraWinToolbars
         End Property
 
         Friend Overrides Function CreateItem(strip As ToolStrip, inMenu As Boolean, inst As ToolBase) As ToolStripItem
-            Dim box As New ToolStripComboBox()
+            Dim box As New StripComboBox()
             If ValueList IsNot Nothing Then
                 For Each vli In ValueList.ValueListItems
                     box.Items.Add(vli)
@@ -349,15 +351,29 @@ Namespace Infragistics.Win.UltraWinToolbars
         End Function
     End Class
 
+    ''' <summary>Mono's host disposes its control from the finalizer thread too, which fails; only an explicit Dispose does here.</summary>
+    Friend Class StripComboBox
+        Inherits ToolStripComboBox
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
     ''' <summary>Hosts a control at a fixed width (the layout would otherwise shrink it to its preferred size).</summary>
     Friend Class FixedHost
         Inherits ToolStripControlHost
-        Private ReadOnly fixedSize As Size
+        Private fixedSize As Size
 
         Friend Sub New(control As Control, width As Integer)
             MyBase.New(control)
             fixedSize = New Size(width, 21)
             AutoSize = False
+            Size = fixedSize
+        End Sub
+
+        Friend Sub Shrink(by As Integer)
+            fixedSize.Width = Math.Max(40, fixedSize.Width - by)
             Size = fixedSize
         End Sub
 

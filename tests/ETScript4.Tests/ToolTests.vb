@@ -5,15 +5,9 @@ Imports Infragistics.Win.UltraWinToolbars
 ''' <summary>The tools and dialogs: accum list, auto-backup, backup manager, revert, window, about.</summary>
 Public Class ToolTests
 
-    Private Const AccumScript As String =
-        "game_manager" & vbCrLf & "{" & vbCrLf & vbTab & "spawn" & vbCrLf & vbTab & "{" & vbCrLf &
-        vbTab & vbTab & "globalaccum 1 set 0" & vbCrLf &
-        vbTab & vbTab & "// globalaccum 2 set 0" & vbCrLf &
-        vbTab & vbTab & "globalaccum 1 inc 1" & vbCrLf & vbTab & "}" & vbCrLf & "}" & vbCrLf &
-        "door" & vbCrLf & "{" & vbCrLf & vbTab & "trigger open" & vbCrLf & vbTab & "{" & vbCrLf &
-        vbTab & vbTab & "accum 3 set 1" & vbCrLf &
-        vbTab & vbTab & "wm_announce ""accum 4 set 1""" & vbCrLf &
-        vbTab & vbTab & "accum 3 abort_if_equal 1" & vbCrLf & vbTab & "}" & vbCrLf & "}" & vbCrLf
+    Private Shared ReadOnly AccumScript As String = ("game_manager|{|\tspawn|\t{|\t\tglobalaccum 1 set 0|\t\t// globalaccum 2 set 0|" &
+        "\t\tglobalaccum 1 inc 1|\t}|}|door|{|\ttrigger open|\t{|\t\taccum 3 set 1|\t\twm_announce ""accum 4 set 1""|" &
+        "\t\taccum 3 abort_if_equal 1|\t}|}|").Replace("|", vbCrLf).Replace("\t", vbTab)
 
     ''' <summary>J21: global accums and the caret's class's accums are listed with their lines
     ''' (none from comments or strings); double-clicking a line selects it in the editor.</summary>
