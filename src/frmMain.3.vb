@@ -99,9 +99,13 @@ Partial Public Class frmMain
                 End If
             Case "btnViewLog"
                 ' The log is opened only if it exists, through the shell's association for .txt
-                ' files.
+                ' files; under Mono, whose shell execute opens no documents, through xdg-open.
                 If File.Exists(AppDataPath & "\Errorlog.txt") Then
-                    Process.Start(AppDataPath & "\Errorlog.txt")
+                    If Path.DirectorySeparatorChar = "/"c Then
+                        Process.Start("xdg-open", """" & (AppDataPath & "\Errorlog.txt").Replace("\"c, "/"c) & """")
+                    Else
+                        Process.Start(AppDataPath & "\Errorlog.txt")
+                    End If
                 End If
             Case "btnUndo"
                 Dim doc As frmDoc = GetDoc()

@@ -124,6 +124,26 @@ Public Class PaneTests
                    Dim i3 = text.LastIndexOf("- Error: " & ex.ToString())
                    Assert.True(i1 >= 0 AndAlso i1 < i2 AndAlso i2 < i3, text)
                    Assert.True(File.GetAttributes(log).HasFlag(FileAttributes.ReadOnly))
+
+                   ' View Log hands the log to the desktop's opener, here an xdg-open that notes it.
+                   Dim bin = Path.Combine(Path.GetTempPath(), "hC_bin")
+                   Directory.CreateDirectory(bin)
+                   Dim opened = Path.Combine(bin, "opened.txt")
+                   File.Delete(opened)
+                   File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & opened & """" & vbLf)
+                   Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+                   Dim oldPath = Environment.GetEnvironmentVariable("PATH")
+                   Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+                   Try
+                       UI.Click("btnViewLog")
+                       Dim sw = Stopwatch.StartNew()
+                       While Not File.Exists(opened) AndAlso sw.ElapsedMilliseconds < 10000
+                           UI.Pump()
+                       End While
+                   Finally
+                       Environment.SetEnvironmentVariable("PATH", oldPath)
+                   End Try
+                   Assert.Equal(Path.GetFullPath(log.Replace("\", "/")), File.ReadAllText(opened).Trim())
                End Sub)
     End Sub
 
