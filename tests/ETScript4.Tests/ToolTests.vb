@@ -192,7 +192,7 @@ Public Class ToolTests
     End Sub
 
     ''' <summary>J27 view: each pane toggle closes and reopens its pane and the View menu's checks
-    ''' follow; Customize hides a toolbar.</summary>
+    ''' follow; Customize hides a toolbar; Reset Window Layout brings both back.</summary>
     <Fact>
     Public Sub PaneTogglesAndCustomize()
         UI.Run(Sub()
@@ -215,7 +215,26 @@ Public Class ToolTests
                                 f.AcceptButton.PerformClick()
                             End Sub)
                    Assert.False(bar.Visible)
-                   frm.toolBarMgr.LoadFromXml(Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "DefaultSettings", "toolBarMgr.xml"))
+
+                   ' Reset Window Layout reads DefaultSettings beside the running program, here the
+                   ' test runner, and reopens the closed pane and shows the hidden toolbar.
+                   UI.Click("btnViewErrorList")
+                   Dim dst = Path.Combine(Application.StartupPath, "DefaultSettings")
+                   Dim made = Not Directory.Exists(dst)
+                   If made Then
+                       Directory.CreateDirectory(dst)
+                       For Each f In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "DefaultSettings"))
+                           File.Copy(f, Path.Combine(dst, Path.GetFileName(f)))
+                       Next
+                   End If
+                   Try
+                       UI.AnswerBox(DialogResult.Yes)
+                       UI.Click("btnResetWindowLayout")
+                   Finally
+                       If made Then Directory.Delete(dst, True)
+                   End Try
+                   Assert.True(bar.Visible)
+                   Assert.False(frm.DockManager.ControlPanes("dockErrorList").Closed)
                End Sub)
     End Sub
 
