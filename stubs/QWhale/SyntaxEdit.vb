@@ -691,12 +691,13 @@ Namespace QWhale.Editor
             ElseIf TypeOf e.Provider Is CodeCompletionHint Then
                 Dim txt As String = HintText(CType(e.Provider, CodeCompletionHint).Text)
                 If txt = String.Empty Then Return
+                ' Shown first: Mono's RichTextBox drops the formatting of text set before its window exists.
+                _hint.Visible = True
                 FillHint(txt)
                 _hint.Tag = Position.Y
                 Dim sz As Size = TextRenderer.MeasureText(_hint.Text, New Font(_hint.Font, FontStyle.Bold), New Size(Math.Max(200, Width - 20) - 8, 0), TextFormatFlags.WordBreak)
-                _hint.Size = sz + New Size(12, 12)
+                _hint.Size = sz + New Size(16, 12 + _hint.Font.Height)
                 _hint.Location = FitIn(pt, _hint.Size)
-                _hint.Visible = True
                 _hint.BringToFront()
             End If
         End Sub
