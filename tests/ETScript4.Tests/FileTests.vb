@@ -250,7 +250,7 @@ Public Class FileTests
                    Dim r3 = UI.Script("hA_r3.script", "// r3")
                    frm.OpenFile(r3)
                    UI.CloseDocs()
-                   Dropdown(frm, "mnuRecentFiles")
+                   UI.Dropdown("mnuRecentFiles")
                    Dim items = Enumerable.Range(1, 10).Select(Function(i) frm.toolBarMgr.Tools("btnRecentFile_" & i).SharedProps).ToList()
                    Assert.All(items, Sub(p) Assert.True(p.Visible))
                    Assert.Equal("1. hA_r11.script", items(0).Caption)
@@ -259,7 +259,7 @@ Public Class FileTests
                    UI.Click("btnRecentFile_9")
                    Assert.Equal(r3, frm.GetDoc().FilePath)
                    UI.Click("btnClearRecentFiles")
-                   Dropdown(frm, "mnuRecentFiles")
+                   UI.Dropdown("mnuRecentFiles")
                    Assert.False(items(0).Visible)
                    UI.CloseDocs()
                    Cleanup()
@@ -281,12 +281,12 @@ Public Class FileTests
                    UI.Click("btnSelectAll")
                    UI.Click("btnCut")
                    Assert.Equal(text, doc.RTB.Text)
-                   Dropdown(frm, "mnuFile")
+                   UI.Dropdown("mnuFile")
                    Assert.Equal({False, True}, Enabled(frm, "btnLock", "btnUnlock"))
                    UI.Click("btnUnlock")
                    Assert.False(doc.RTB.ReadOnly)
                    Assert.Null(frm.MdiManager.TabFromForm(doc).Settings.TabAppearance.Image)
-                   Dropdown(frm, "mnuFile")
+                   UI.Dropdown("mnuFile")
                    Assert.Equal({True, False}, Enabled(frm, "btnLock", "btnUnlock"))
                    UI.CloseDocs()
                End Sub)
@@ -308,18 +308,18 @@ Public Class FileTests
                    For Each k In keys
                        frm.toolBarMgr.Tools(k).SharedProps.Enabled = True
                    Next
-                   Dropdown(frm, "mnuFile")
-                   Dropdown(frm, "mnuEdit")
+                   UI.Dropdown("mnuFile")
+                   UI.Dropdown("mnuEdit")
                    Assert.All(Enabled(frm, keys), Sub(x) Assert.False(x))
 
                    doc = frm.NewFile()
                    doc.RTB.Selection.SelectAll()
                    doc.RTB.Selection.SelectedText = "x"
                    doc.RTB.Selection.SelectAll()
-                   Dropdown(frm, "mnuEdit")
+                   UI.Dropdown("mnuEdit")
                    Assert.Equal({True, True, True, False}, Enabled(frm, "btnCut", "btnCopy", "btnUndo", "btnRedo"))
                    UI.Click("btnUndo")
-                   Dropdown(frm, "mnuEdit")
+                   UI.Dropdown("mnuEdit")
                    Assert.True(Enabled(frm, "btnRedo")(0))
                    UI.CloseDocs()
                End Sub)
@@ -332,10 +332,6 @@ Public Class FileTests
     Private Shared Function Enabled(ByVal frm As frmMain, ParamArray keys() As String) As Boolean()
         Return keys.Select(Function(k) frm.toolBarMgr.Tools(k).SharedProps.Enabled).ToArray()
     End Function
-
-    Private Shared Sub Dropdown(ByVal frm As frmMain, ByVal key As String)
-        UI.Raise(frm, "ToolBarsManager_BeforeToolDropdown", frm.toolBarMgr, New BeforeToolDropdownEventArgs(frm.toolBarMgr.Tools(key)))
-    End Sub
 
     ''' <summary>Runs the main window's Load again, as a start of the program does.</summary>
     Private Shared Sub Start(ByVal frm As frmMain)

@@ -177,7 +177,7 @@ Public Class PaneTests
                                  ctls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = other
                                  ctls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
                              End Sub)
-                   Raise(frm, "EntityListToolBarMgr_ToolClick", frm.EntityListToolBarMgr, "btnSelectBSP")
+                   UI.ClickTool(frm, "EntityListToolBarMgr_ToolClick", frm.EntityListToolBarMgr, "btnSelectBSP")
                    Assert.Equal({"hc_tank||script_mover"}, Rows(frm))
                    Assert.Contains("hc_tank", Reswords(doc))
                    File.Delete(other)
@@ -209,12 +209,7 @@ Public Class PaneTests
 #Region "Helpers"
 
     Private Shared Sub FileTool(ByVal key As String)
-        Raise(UI.Main(), "FileBrowserToolBar_ToolClick", UI.Main().FileBrowserToolBar, key)
-    End Sub
-
-    Friend Shared Sub Raise(ByVal frm As Object, ByVal handler As String, ByVal mgr As UltraToolbarsManager, ByVal key As String)
-        UI.Raise(frm, handler, mgr, New ToolClickEventArgs(mgr.Tools(key)))
-        UI.Pump()
+        UI.ClickTool(UI.Main(), "FileBrowserToolBar_ToolClick", UI.Main().FileBrowserToolBar, key)
     End Sub
 
     ''' <summary>Waits for the populator thread to add the file's node.</summary>
@@ -274,7 +269,7 @@ Public Class PaneTests
     Private Shared Sub Filter(ByVal frm As frmMain, ByVal text As String, ByVal type As String)
         DirectCast(frm.EntityListToolBarMgr.Tools("txtFilter"), TextBoxTool).Text = text
         DirectCast(frm.EntityListToolBarMgr.Tools("cboFilter"), ComboBoxTool).Text = type
-        Raise(frm, "EntityListToolBarMgr_ToolClick", frm.EntityListToolBarMgr, "btnFilter")
+        UI.ClickTool(frm, "EntityListToolBarMgr_ToolClick", frm.EntityListToolBarMgr, "btnFilter")
     End Sub
 
     Private Shared Function Rows(ByVal frm As frmMain) As String()

@@ -97,7 +97,7 @@ Public Class ToolTests
                                 Assert.Equal(2, bm.list.Items.Count)
 
                                 Pick(bm.list, "hC_bm_1.bak")
-                                PaneTests.Raise(bm, "ToolBarsManager_ToolClick", bm.ToolBarsManager, "btnOpen")
+                                UI.ClickTool(bm, "ToolBarsManager_ToolClick", bm.ToolBarsManager, "btnOpen")
                                 Dim doc = frm.GetDoc()
                                 Assert.Equal("old", doc.RTB.Text.TrimEnd())
                                 Assert.Equal("", doc.FilePath)
@@ -106,11 +106,11 @@ Public Class ToolTests
 
                                 Pick(bm.list, "hC_bm_1.bak")
                                 UI.AnswerBox(DialogResult.Yes)
-                                PaneTests.Raise(bm, "ToolBarsManager_ToolClick", bm.ToolBarsManager, "btnDelete")
+                                UI.ClickTool(bm, "ToolBarsManager_ToolClick", bm.ToolBarsManager, "btnDelete")
                                 Assert.Equal({"hC_bm_2.bak"}, bm.list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
                                 Assert.True(Directory.Exists(dir))
                                 UI.AnswerBox(DialogResult.Yes)
-                                PaneTests.Raise(bm, "ToolBarsManager_ToolClick", bm.ToolBarsManager, "btnDeleteAll")
+                                UI.ClickTool(bm, "ToolBarsManager_ToolClick", bm.ToolBarsManager, "btnDeleteAll")
                                 Assert.False(Directory.Exists(dir))
                             End Sub)
                    UI.CloseDocs()
@@ -164,23 +164,23 @@ Public Class ToolTests
                    Dim d2 = frm.NewFile()
                    UI.Click("btnSplit")
                    Assert.True(d2.RTB.HorzSplitEdit.Visible)
-                   Assert.Equal("Remove Split", Dropdown(frm, "mnuWindow", "btnSplit").SharedProps.Caption)
+                   Assert.Equal("Remove Split", UI.Dropdown("mnuWindow", "btnSplit").SharedProps.Caption)
                    UI.Click("btnSplit")
                    Assert.True(d2.RTB.HorzSplitEdit Is Nothing OrElse Not d2.RTB.HorzSplitEdit.Visible)
-                   Assert.Equal("Split Document", Dropdown(frm, "mnuWindow", "btnSplit").SharedProps.Caption)
+                   Assert.Equal("Split Document", UI.Dropdown("mnuWindow", "btnSplit").SharedProps.Caption)
 
                    UI.Click("btnWindows")
                    Dim w = Global.ETScript4.My.MyProject.Forms.frmWindows
                    Assert.Equal({"hC_w.script", d2.Text}, w.list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
                    Pick(w.list, "hC_w.script")
-                   PaneTests.Raise(w, "ToolBarsManager_ToolClick", w.ToolBarsManager, "btnActivate")
+                   UI.ClickTool(w, "ToolBarsManager_ToolClick", w.ToolBarsManager, "btnActivate")
                    Assert.Same(d1, frm.GetDoc())
                    d1.RTB.Text = "two"
                    Pick(w.list, "hC_w.script")
-                   PaneTests.Raise(w, "ToolBarsManager_ToolClick", w.ToolBarsManager, "btnSave")
+                   UI.ClickTool(w, "ToolBarsManager_ToolClick", w.ToolBarsManager, "btnSave")
                    Assert.Equal("two", File.ReadAllText(p).TrimEnd())
                    Pick(w.list, d2.Text)
-                   PaneTests.Raise(w, "ToolBarsManager_ToolClick", w.ToolBarsManager, "btnClose")
+                   UI.ClickTool(w, "ToolBarsManager_ToolClick", w.ToolBarsManager, "btnClose")
                    Assert.Equal({"hC_w.script"}, w.list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
                    w.Close()
 
@@ -201,10 +201,10 @@ Public Class ToolTests
                                      ({"btnViewErrorList", "dockErrorList"}), ({"btnViewEntityList", "dockEntityList"})}
                        UI.Click(pair(0))
                        Assert.True(frm.DockManager.ControlPanes(pair(1)).Closed)
-                       Assert.False(DirectCast(Dropdown(frm, "mnuView", pair(0)), StateButtonTool).Checked)
+                       Assert.False(DirectCast(UI.Dropdown("mnuView", pair(0)), StateButtonTool).Checked)
                        UI.Click(pair(0))
                        Assert.False(frm.DockManager.ControlPanes(pair(1)).Closed)
-                       Assert.True(DirectCast(Dropdown(frm, "mnuView", pair(0)), StateButtonTool).Checked)
+                       Assert.True(DirectCast(UI.Dropdown("mnuView", pair(0)), StateButtonTool).Checked)
                    Next
 
                    Dim bar = frm._frmMain_Toolbars_Dock_Area_Top.Controls.OfType(Of ToolStrip)().Single(Function(s) s.Text = "FileToolBar")
@@ -274,12 +274,6 @@ Public Class ToolTests
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
         Assert.True(answered)
     End Sub
-
-    ''' <summary>Opens a menu of the main window (BeforeToolDropdown) and returns one of its tools.</summary>
-    Private Shared Function Dropdown(ByVal frm As frmMain, ByVal menu As String, ByVal key As String) As ToolBase
-        UI.Raise(frm, "ToolBarsManager_BeforeToolDropdown", frm.toolBarMgr, New BeforeToolDropdownEventArgs(frm.toolBarMgr.Tools(menu)))
-        Return frm.toolBarMgr.Tools(key)
-    End Function
 
     Private Shared Sub Pick(ByVal list As ListView, ByVal text As String)
         For Each i As ListViewItem In list.Items

@@ -1,6 +1,7 @@
 Imports System.Threading
 Imports System.Runtime.ExceptionServices
 Imports ETScript4
+Imports Infragistics.Win.UltraWinToolbars
 
 ''' <summary>
 ''' Runs the tests' steps on one UI thread, where the program's forms live, starts the main window
@@ -122,8 +123,20 @@ Friend Module UI
     End Function
     ''' <summary>Clicks a tool of the main window's menus and tool bars.</summary>
     Public Sub Click(ByVal key As String)
-        Dim frm = Main()
-        Raise(frm, "ToolBarsManager_ToolClick", frm.toolBarMgr, New Infragistics.Win.UltraWinToolbars.ToolClickEventArgs(frm.toolBarMgr.Tools(key)))
+        ClickTool(Main(), "ToolBarsManager_ToolClick", Main().toolBarMgr, key)
+    End Sub
+
+    ''' <summary>Clicks a tool of a form's toolbars manager, through the form's ToolClick handler.</summary>
+    Public Sub ClickTool(ByVal target As Object, ByVal handler As String, ByVal mgr As UltraToolbarsManager, ByVal key As String)
+        Raise(target, handler, mgr, New ToolClickEventArgs(mgr.Tools(key)))
         Pump()
     End Sub
+
+    ''' <summary>Opens a menu of the main window (its BeforeToolDropdown handler) and returns the
+    ''' tool named by key.</summary>
+    Public Function Dropdown(ByVal menu As String, Optional ByVal key As String = Nothing) As ToolBase
+        Dim frm = Main()
+        Raise(frm, "ToolBarsManager_BeforeToolDropdown", frm.toolBarMgr, New BeforeToolDropdownEventArgs(frm.toolBarMgr.Tools(menu)))
+        Return If(key Is Nothing, Nothing, frm.toolBarMgr.Tools(key))
+    End Function
 End Module
