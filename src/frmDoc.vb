@@ -318,8 +318,8 @@ Public Class frmDoc
         Me.Text = MapName
         If DocChanged Then
             Me.Text &= "*"
-            frmMain.UpdateTitle()
         End If
+        frmMain.UpdateTitle()
     End Sub
 
     Private Sub ToolBarsManager_ToolClick(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles toolBarMgr.ToolClick

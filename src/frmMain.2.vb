@@ -133,6 +133,7 @@ Partial Public Class frmMain
         ElseIf DocsChanged.Count = 1 Then
 
             'If the doc has changed, we need to close it here.
+            RememberDocs()
             DocsChanged(0).Close()
             ' The single changed document asks about its own changes when closed. If it is still
             ' visible, that close was cancelled, so the exit is cancelled too.
@@ -230,6 +231,7 @@ Partial Public Class frmMain
                                 "The following file is already open:" & item.FilePath)
                 path = String.Empty
                 item.Activate()
+                Exit For
             End If
         Next
 

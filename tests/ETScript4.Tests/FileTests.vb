@@ -28,7 +28,8 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J1: the documents open at exit are remembered and reopen at the next start;
+    ''' <summary>J1: the documents open at exit (one of them changed and saved through the prompt)
+    ''' are remembered and reopen at the next start;
     ''' without remembered documents (and no .script argument) the start opens one new document.</summary>
     <Fact>
     Public Sub StartReopensRememberedDocsElseOneNewDocument()
@@ -38,9 +39,11 @@ Public Class FileTests
                    UI.CloseDocs()
                    Dim a = UI.Script("hA_start1.script", "// one"), b = UI.Script("hA_start2.script", "// two")
                    frm.OpenFile(a)
-                   frm.OpenFile(b)
+                   frm.OpenFile(b).RTB.Text = "// two changed"
                    s.RememberDocs = True
+                   UI.AnswerBox(DialogResult.Yes)
                    UI.Raise(frm, "frmMain_FormClosing", frm, New FormClosingEventArgs(CloseReason.UserClosing, False))
+                   Assert.Equal("// two changed", File.ReadAllText(b))
                    UI.CloseDocs()
                    Start(frm)
                    Assert.Equal({a, b}, Docs(frm).Select(Function(d) d.FilePath).OrderBy(Function(x) x))
@@ -99,7 +102,7 @@ Public Class FileTests
     End Sub
 
     ''' <summary>J3: File > Open opens the files picked together, backing each up on load; opening
-    ''' an open file again activates it and reports it in the error list.</summary>
+    ''' an open file again (untitled documents open too) activates it and reports it once in the error list.</summary>
     <Fact>
     Public Sub OpenSeveralBacksUpAndReportsAlreadyOpen()
         UI.Run(Sub()
@@ -113,10 +116,14 @@ Public Class FileTests
                    UI.Click("btnOpen")
                    Assert.Equal({"hA_open1.script", "hA_open2.script"}, Docs(frm).Select(Function(d) d.Text).OrderBy(Function(x) x))
                    Assert.Equal("// two", File.ReadAllText(AppDataPath & "\AutoBackup\hA_open2\hA_open2_1.bak"))
+                   frm.NewFile()
+                   frm.NewFile()
+                   Dim errors = frm.lvwErrorList.Items.Count
                    Assert.Null(frm.OpenFile(a))
                    UI.Pump()
                    Assert.Equal(a, frm.GetDoc().FilePath)
-                   Assert.Equal(2, Docs(frm).Count)
+                   Assert.Equal(4, Docs(frm).Count)
+                   Assert.Equal(errors + 1, frm.lvwErrorList.Items.Count)
                    Assert.Contains("already open", frm.lvwErrorList.Items(0).SubItems(2).Text)
                    UI.CloseDocs()
                    Cleanup()
@@ -124,7 +131,7 @@ Public Class FileTests
     End Sub
 
     ''' <summary>J4: Save writes the text and the .bms bookmarks beside it and drops the '*';
-    ''' Save on a new document asks for a path (Save As); Save All saves every document.</summary>
+    ''' Save on a new document asks for a path (Save As); Save All saves every document, and the main title follows.</summary>
     <Fact>
     Public Sub SaveSaveAsAndSaveAllWriteTextAndBookmarks()
         UI.Run(Sub()
@@ -155,6 +162,7 @@ Public Class FileTests
                    UI.Click("btnSaveAll")
                    Assert.Equal("// all1", File.ReadAllText(a))
                    Assert.Equal("// all2", File.ReadAllText(b))
+                   Assert.StartsWith("hA_save2.script - [", frm.Text)
                    Assert.Equal({"hA_save1.script", "hA_save2.script"}, Docs(frm).Select(Function(d) d.Text).OrderBy(Function(x) x))
                    UI.CloseDocs()
                    Cleanup()
