@@ -60,8 +60,14 @@ Namespace Infragistics.Win.UltraWinTabbedMdi
                 tabs(form) = tab
                 strip.Items.Add(tab.Button)
                 AddHandler form.FormClosed, Sub()
+                                                Dim i As Integer = strip.Items.IndexOf(tab.Button)
                                                 strip.Items.Remove(tab.Button)
                                                 tabs.Remove(form)
+                                                ' The active form's neighbour tab (none after the last) becomes active, and
+                                                ' the parent raises MdiChildActivate for it, which Mono leaves out on a close.
+                                                If Not tab.Button.Checked OrElse MdiParent Is Nothing Then Return
+                                                Dim nextTab = strip.Items.Cast(Of ToolStripItem)().ElementAtOrDefault(Math.Min(i, strip.Items.Count - 1))
+                                                GetType(Form).GetMethod("ActivateMdiChild", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(MdiParent, {tabs.FirstOrDefault(Function(p) p.Value.Button Is nextTab).Key})
                                             End Sub
                 form.WindowState = FormWindowState.Maximized
             End If

@@ -170,7 +170,7 @@ Public Class FileTests
     End Sub
 
     ''' <summary>J6: one changed document asks once, Yes/No/Cancel: Exit answered Cancel keeps the
-    ''' program and the document; Close answered Yes saves it and closes it.</summary>
+    ''' program and the document; Close answered Yes saves it and closes it, and the main title follows the document left, then none.</summary>
     <Fact>
     Public Sub CloseAndExitAskOnceForOneChangedDocument()
         UI.Run(Sub()
@@ -178,7 +178,7 @@ Public Class FileTests
                    UI.CloseDocs()
                    Dim a = UI.Script("hA_close1.script", "// one")
                    Dim doc = frm.OpenFile(a)
-                   frm.NewFile()
+                   Dim other = frm.NewFile()
                    doc.RTB.Text = "// changed"
                    Dim asked = 0
                    UI.Answer(Sub(f)
@@ -199,7 +199,9 @@ Public Class FileTests
                    Assert.Equal(2, asked)
                    Assert.True(doc.IsDisposed)
                    Assert.Equal("// changed", File.ReadAllText(a))
-                   UI.CloseDocs()
+                   Assert.StartsWith(other.Text & " - [ " & Application.ProductName & " ]", frm.Text)
+                   UI.Click("btnClose")
+                   Assert.Equal(Application.ProductName, frm.Text)
                    Cleanup()
                End Sub)
     End Sub
