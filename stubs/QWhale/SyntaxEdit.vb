@@ -110,6 +110,7 @@ Namespace QWhale.Editor
             AddHandler View.KeyDown, Sub(s, e) OnKeyDown(e)
             AddHandler View.KeyUp, AddressOf View_KeyUp
             AddHandler View.KeyPress, Sub(s, e) OnKeyPress(e)
+            AddHandler View.KeyPress, AddressOf View_KeyPress
             AddHandler View.MouseUp, Sub(s, e) SyncFromView()
             AddHandler View.MouseDown, Sub(s, e) HidePopups()
             AddHandler View.VScroll, Sub(s, e) _gutter.Invalidate()
@@ -287,6 +288,7 @@ Namespace QWhale.Editor
                 If value = _whiteSpace Then Return
                 _whiteSpace = value
                 PushTextToView()
+                PushSelectionToView()
                 If _source.ErrorRanges.Count > 0 Then Source_ErrorsChanged()
                 If _horzSplitEdit IsNot Nothing Then _horzSplitEdit.WhiteSpaceVisible = value
             End Set
@@ -339,7 +341,8 @@ Namespace QWhale.Editor
             Return s.Replace(ChrW(&HB7), " "c).Replace(ChrW(&HBB), ControlChars.Tab)
         End Function
 
-        ''' <summary>Brings the RichTextBox's text in line with the source, replacing only the changed part.</summary>
+        ''' <summary>Brings the RichTextBox's text in line with the source, replacing only the changed part, or
+        ''' all of it where Mono's Select, after some block edits, selected other than that part.</summary>
         Private Sub PushTextToView()
             Dim want As String = ToView(_source.Text)
             Dim have As String = EditSource.Normalize(View.Text)
@@ -355,6 +358,7 @@ Namespace QWhale.Editor
                     EditSource.Diff(have, want, start, oldLen, newLen)
                     View.Select(start, oldLen)
                     View.SelectedText = want.Substring(start, newLen)
+                    If EditSource.Normalize(View.Text) <> want Then View.Text = want
                 End If
             Finally
                 View.ReadOnly = wasReadOnly
@@ -562,6 +566,16 @@ Namespace QWhale.Editor
             ReplaceText(_selStart, _selLen, s)
         End Sub
 
+        ''' <summary>One of the lexer's CodeCompletionChars, typed while its Options hold CodeCompletion, goes in
+        ''' and then lists the members.</summary>
+        Private Sub View_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+            Dim p As QWhale.Syntax.Parser = TryCast(_lexer, QWhale.Syntax.Parser)
+            If e.Handled OrElse p Is Nothing OrElse (p.Options And QWhale.Syntax.SyntaxOptions.CodeCompletion) = 0 OrElse Array.IndexOf(p.CodeCompletionChars, e.KeyChar) < 0 Then Return
+            SyncFromView()
+            e.Handled = ReplaceText(_selStart, _selLen, e.KeyChar)
+            If e.Handled Then ListMembers()
+        End Sub
+
         Private Sub View_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
             SyncFromView()
             OnKeyUp(e)
@@ -760,9 +774,13 @@ Namespace QWhale.Editor
             Return New Point(x, y)
         End Function
 
+        ''' <summary>Hides the list and the hint, and has the whole view redrawn where one was shown: Mono
+        ''' repaints the uncovered part of the text shifted.</summary>
         Friend Sub HidePopups()
+            Dim shown As Boolean = _ccBox.Visible OrElse _hint.Visible
             _ccBox.Visible = False
             _hint.Visible = False
+            If shown Then View.Invalidate()
         End Sub
 
         ''' <summary>The word at the caret: the run of characters other than spaces and tabs around it.</summary>

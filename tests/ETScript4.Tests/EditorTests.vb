@@ -141,8 +141,8 @@ Public Class EditorTests
     End Sub
 
     ''' <summary>J12 line commands: comment / uncomment (the selection still covering the same
-    ''' lines), indent / unindent, untabify / tabify, lowercase, and the whitespace and word wrap
-    ''' toggles that go round through SyntaxSettings.</summary>
+    ''' lines), indent / unindent (the text shown following), untabify / tabify, lowercase, and the
+    ''' whitespace (keeping the selection shown) and word wrap toggles that go round through SyntaxSettings.</summary>
     <Fact>
     Public Sub LineCommands()
         UI.Run(Sub()
@@ -162,6 +162,7 @@ Public Class EditorTests
                    Assert.Equal("a" & vbLf & ind & ind & "b" & vbLf & ind & ind & "c", d.RTB.Text)
                    UI.Click("btnUnindent")
                    Assert.Equal("a" & vbLf & ind & "b" & vbLf & ind & "c", d.RTB.Text)
+                   Assert.Equal(d.RTB.Text, UI.View(d.RTB).Text.Replace(vbCr, ""))
                    d.RTB.Text = vbTab & "B" & vbLf & "    C"
                    UI.Click("btnSelectAll")
                    UI.Click("btnUntabifySel")
@@ -172,7 +173,9 @@ Public Class EditorTests
                    Assert.Equal(vbTab & "b" & vbLf & vbTab & "c", d.RTB.Text)
 
                    Dim ss As New QWhale.Editor.Dialogs.SyntaxSettings()
+                   UI.Click("btnSelectAll")
                    UI.Click("btnViewWhitespace")
+                   Assert.Equal(d.RTB.Text.Length, UI.View(d.RTB).SelectedText.Length)
                    UI.Click("btnWordwrap")
                    ss.LoadFromEdit(d.RTB)
                    Assert.True(ss.WhiteSpaceVisible AndAlso ss.WordWrap)

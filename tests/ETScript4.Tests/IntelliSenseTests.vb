@@ -49,7 +49,7 @@ Public Class IntelliSenseTests
 
     ''' <summary>J15 List Members: accum operators after "accum N", events on a free line of a
     ''' class, else keywords and distinct BSP script and target names; the member matching the
-    ''' word at the caret is preselected.</summary>
+    ''' word at the caret is preselected; typing "." (one of the parser's completion characters) lists them too.</summary>
     <Fact>
     Public Sub ListMembersFitThePlaceOfTheCaret()
         UI.Run(Sub()
@@ -74,6 +74,14 @@ Public Class IntelliSenseTests
                    Assert.Equal({0, 3, 4, 3, 4}, {"wait", "door1", "gate_t", "lift", "lift_t"}.Select(Function(n) Member(e, n).ImageIndex))
                    Assert.Equal("trigger", Names(e)(e.SelIndex))
                    Assert.Contains("(Keyword) Calls a specified Event", Member(e, "trigger").Description)
+
+                   Dim got As CodeCompletionArgs = Nothing
+                   AddHandler doc.RTB.NeedCodeCompletion, Sub(s, a) got = a
+                   UI.Type(doc.RTB, "x"c)
+                   Assert.Null(got)
+                   UI.Type(doc.RTB, "."c)
+                   Assert.Equal(vbTab & vbTab & "trigx.", doc.RTB.Lines(5))
+                   Assert.Equal(CodeCompletionType.ListMembers, got.CompletionType)
                End Sub)
     End Sub
 
@@ -205,7 +213,7 @@ Public Class IntelliSenseTests
                    ' the keyboard does) leaves the combos stale until the next step rebuilds them.
                    doc.RTB.Position = New Point(0, 20)
                    doc.RTB.Selection.SelectedText = "}" & vbCrLf & "lift" & vbCrLf & "{" & vbCrLf & vbTab & "spawn" & vbCrLf & vbTab & "{" & vbCrLf & vbTab & "}" & vbCrLf
-                   Dim view = doc.RTB.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).OfType(Of RichTextBox).First()
+                   Dim view = UI.View(doc.RTB)
                    doc.RTB.Position = New Point(1, 16)
                    view.SelectedText = "x"
                    Assert.Equal(21, at("btnNextClass"))

@@ -121,6 +121,18 @@ Friend Module UI
         File.WriteAllText(p, text)
         Return p
     End Function
+    ''' <summary>The text box that shows an editor's text and takes its keys.</summary>
+    Public Function View(ByVal edit As QWhale.Editor.SyntaxEdit) As RichTextBox
+        Return edit.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).OfType(Of RichTextBox).First()
+    End Function
+
+    ''' <summary>Types a character into an editor, as the keyboard does.</summary>
+    Public Sub Type(ByVal edit As QWhale.Editor.SyntaxEdit, ByVal c As Char)
+        Dim args As Object() = {Message.Create(View(edit).Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)}
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(View(edit), args)
+        Pump()
+    End Sub
+
     ''' <summary>Clicks a tool of the main window's menus and tool bars.</summary>
     Public Sub Click(ByVal key As String)
         ClickTool(Main(), "ToolBarsManager_ToolClick", Main().toolBarMgr, key)
