@@ -106,6 +106,8 @@ Namespace QWhale.Editor
             If block = src.Text.Substring(a, b - a) Then Return
             If selLen > 0 Then
                 _edit.ReplaceText(a, b - a, block, True)
+                ' A selection that ended at the start of a line still does.
+                If l2 < pe.Y Then _edit.SetSelection(a, block.Length + 1)
             Else
                 Dim firstDelta As Integer = lines(0).Length - src.LineLength(l1)
                 _edit.ReplaceText(a, b - a, block)

@@ -342,7 +342,8 @@ Namespace QWhale.Editor
         End Function
 
         ''' <summary>Brings the RichTextBox's text in line with the source, replacing only the changed part, or
-        ''' all of it where Mono's Select, after some block edits, selected other than that part.</summary>
+        ''' all of it where Mono's Select, after some block edits, selected other than that part. The whole view
+        ''' is redrawn after a patch: Mono leaves the rows below a changed line break drawn as they were.</summary>
         Private Sub PushTextToView()
             Dim want As String = ToView(_source.Text)
             Dim have As String = EditSource.Normalize(View.Text)
@@ -359,6 +360,7 @@ Namespace QWhale.Editor
                     View.Select(start, oldLen)
                     View.SelectedText = want.Substring(start, newLen)
                     If EditSource.Normalize(View.Text) <> want Then View.Text = want
+                    View.Invalidate()
                 End If
             Finally
                 View.ReadOnly = wasReadOnly
@@ -689,8 +691,8 @@ Namespace QWhale.Editor
             RunCompletion(CodeCompletionType.CompleteWord)
         End Sub
 
+        ''' <summary>Shows what the handler gives; an open list or hint stays when it gives nothing.</summary>
         Private Sub RunCompletion(ByVal type As CodeCompletionType)
-            HidePopups()
             Dim e As New CodeCompletionArgs With {.CompletionType = type}
             RaiseEvent NeedCodeCompletion(Me, e)
             If Not e.NeedShow OrElse e.Provider Is Nothing Then Return
@@ -698,6 +700,7 @@ Namespace QWhale.Editor
             If TypeOf e.Provider Is IListMembers Then
                 Dim members As IListMembers = CType(e.Provider, IListMembers)
                 If members.Count = 0 Then Return
+                HidePopups()
                 _ccBox.Fill(members, e.SelIndex)
                 _ccBox.Location = FitIn(pt, _ccBox.Size)
                 _ccBox.Visible = True
@@ -705,6 +708,7 @@ Namespace QWhale.Editor
             ElseIf TypeOf e.Provider Is CodeCompletionHint Then
                 Dim txt As String = HintText(CType(e.Provider, CodeCompletionHint).Text)
                 If txt = String.Empty Then Return
+                HidePopups()
                 ' Shown first: Mono's RichTextBox drops the formatting of text set before its window exists.
                 _hint.Visible = True
                 FillHint(txt)

@@ -140,7 +140,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J12 line commands: comment / uncomment (the selection still covering the same
+    ''' <summary>J12 line commands: comment / indent / uncomment (the selection still covering the same
     ''' lines), indent / unindent (the text shown following), untabify / tabify, lowercase, and the
     ''' whitespace (keeping the selection shown) and word wrap toggles that go round through SyntaxSettings.</summary>
     <Fact>
@@ -151,14 +151,17 @@ Public Class EditorTests
                    UI.Click("btnComment")
                    Assert.Equal("//a" & vbLf & "//b" & vbLf & "c", d.RTB.Text)
                    Assert.Equal("//a" & vbLf & "//b" & vbLf, d.RTB.Selection.SelectedText)
+                   UI.Click("btnIndent")
                    UI.Click("btnUncomment")
+                   Dim ind = If(Global.ETScript4.My.MySettings.Default.UseSpaces, "    ", vbTab)
+                   Assert.Equal(ind & "a" & vbLf & ind & "b" & vbLf & "c", d.RTB.Text)
+                   Assert.Equal(ind & "a" & vbLf & ind & "b" & vbLf, d.RTB.Selection.SelectedText)
+                   UI.Click("btnUnindent")
                    Assert.Equal("a" & vbLf & "b" & vbLf & "c", d.RTB.Text)
-                   Assert.Equal("a" & vbLf & "b" & vbLf, d.RTB.Selection.SelectedText)
 
                    SelectText(d, 0, 1, 1, 2)
                    UI.Click("btnIndent")
                    UI.Click("btnIndent")
-                   Dim ind = If(Global.ETScript4.My.MySettings.Default.UseSpaces, "    ", vbTab)
                    Assert.Equal("a" & vbLf & ind & ind & "b" & vbLf & ind & ind & "c", d.RTB.Text)
                    UI.Click("btnUnindent")
                    Assert.Equal("a" & vbLf & ind & "b" & vbLf & ind & "c", d.RTB.Text)

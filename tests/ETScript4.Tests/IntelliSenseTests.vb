@@ -86,7 +86,7 @@ Public Class IntelliSenseTests
     End Sub
 
     ''' <summary>J15 Complete Word: a unique prefix is completed in place; a prefix that several
-    ''' members share shows the list at the first of them.</summary>
+    ''' members share shows the list at the first of them, which stays open when Space is released.</summary>
     <Fact>
     Public Sub CompleteWordCompletesUniquePrefixElseLists()
         UI.Run(Sub()
@@ -100,6 +100,8 @@ Public Class IntelliSenseTests
                    Assert.True(e.NeedShow)
                    Assert.Equal("wait", Names(e)(e.SelIndex))
                    Assert.Equal(vbTab & vbTab & "wai", doc.RTB.Lines(6))
+                   UI.Raise(doc, "RTB_KeyUp", doc.RTB, New KeyEventArgs(Keys.Space))
+                   Assert.True(doc.RTB.CodeCompletionBox.Visible)
                End Sub)
     End Sub
 
