@@ -85,7 +85,7 @@ Partial Class frmAccumList
         Me.lstGlobalLoc.Location = New System.Drawing.Point(140, 128)
         Me.lstGlobalLoc.Name = "lstGlobalLoc"
         Me.lstGlobalLoc.Size = New System.Drawing.Size(75, 125)
-        Me.lstGlobalLoc.Sorted = True
+        Me.lstGlobalLoc.Sorted = False
         Me.lstGlobalLoc.TabIndex = 8
         '
         'lstGlobal
@@ -147,7 +147,7 @@ Partial Class frmAccumList
         Me.lstLocalLoc.Location = New System.Drawing.Point(140, 128)
         Me.lstLocalLoc.Name = "lstLocalLoc"
         Me.lstLocalLoc.Size = New System.Drawing.Size(75, 125)
-        Me.lstLocalLoc.Sorted = True
+        Me.lstLocalLoc.Sorted = False
         Me.lstLocalLoc.TabIndex = 4
         '
         'lstLocal

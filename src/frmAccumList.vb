@@ -71,6 +71,9 @@ Public Class frmAccumList
 		End If
 		If cData IsNot Nothing Then
 			FindLocalAccums(_doc, cData)
+		Else
+			lstLocal.Items.Clear()
+			lstLocalLoc.Items.Clear()
 		End If
 	End Sub
 

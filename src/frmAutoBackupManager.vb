@@ -83,13 +83,13 @@ Public Class frmAutoBackupManager
 			' Bytes to kilobytes with two decimals, e.g. 1536 bytes shows as "1.5 kB".
 			itm.SubItems.Add(CStr(Math.Round(fi.Length / 1024, 2)) & " kB")
 
-			' Icons are cached in the image list under their handle text, so each handle is added
-			' once and shared by all items that return it.
+			' Icons are cached in the image list under their system image-list index, so each icon
+			' is added once and shared by all items that return it.
 			shfi = Me.GetImageHandle(backupFile)
-			If Not iml.Images.ContainsKey(shfi.hIcon.ToString) Then
-				iml.Images.Add(shfi.hIcon.ToString, System.Drawing.Icon.FromHandle(shfi.hIcon))
+			If Not iml.Images.ContainsKey(shfi.iIcon.ToString) Then
+				iml.Images.Add(shfi.iIcon.ToString, System.Drawing.Icon.FromHandle(shfi.hIcon))
 			End If
-			itm.ImageKey = shfi.hIcon.ToString
+			itm.ImageKey = shfi.iIcon.ToString
 			Me.list.Items.Add(itm)
 		Next
 	End Sub
@@ -133,7 +133,7 @@ Public Class frmAutoBackupManager
 							' first.
 							File.SetAttributes(filePath, FileAttributes.Normal)
 							File.Delete(filePath)
-							RefreshList()
+							cal_ValueChanged(cal, EventArgs.Empty)
 							' Runs after the list refresh; the map folder is removed only once no
 							' *.bak files remain in it.
 							CheckDeleteFolder()
@@ -154,7 +154,7 @@ Public Class frmAutoBackupManager
 								File.Delete(filePath)
 							End If
 						Next
-						RefreshList()
+						cal_ValueChanged(cal, EventArgs.Empty)
 						CheckDeleteFolder()
 					End If
 				End If
@@ -243,10 +243,10 @@ Public Class frmAutoBackupManager
             itm.SubItems.Add(CStr(Math.Round(fi.Length / 1024, 2)) & " kB")
 
             Dim shfi As SHFILEINFO = Me.GetImageHandle(fi.FullName)
-            If Not iml.Images.ContainsKey(shfi.hIcon.ToString) Then
-                iml.Images.Add(shfi.hIcon.ToString, System.Drawing.Icon.FromHandle(shfi.hIcon))
+            If Not iml.Images.ContainsKey(shfi.iIcon.ToString) Then
+                iml.Images.Add(shfi.iIcon.ToString, System.Drawing.Icon.FromHandle(shfi.hIcon))
             End If
-            itm.ImageKey = shfi.hIcon.ToString
+            itm.ImageKey = shfi.iIcon.ToString
             Me.list.Items.Add(itm)
         Next
 

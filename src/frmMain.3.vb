@@ -121,7 +121,7 @@ Partial Public Class frmMain
             Case "btnInsertDate"
                 Dim doc As frmDoc = GetDoc()
                 If doc IsNot Nothing Then
-                    doc.RTB.Selection.SelectedText = Now.Date.ToString
+                    doc.RTB.Selection.SelectedText = Now.Date.ToShortDateString
                 End If
             Case "btnInsertMapname"
                 Dim doc As frmDoc = GetDoc()

@@ -247,7 +247,7 @@ Partial Public Class frmMain
 
     Private Sub RefreshFileBrowser()
         tvFileBrowser.Nodes.Clear()
-        AddFileBrowserDir(My.Settings.WolfPath)
+        If Directory.Exists(My.Settings.WolfPath) Then AddFileBrowserDir(My.Settings.WolfPath)
         ' ScriptsPath is only added when it differs from WolfPath and exists.
         If My.Settings.ScriptsPath <> My.Settings.WolfPath And Directory.Exists(My.Settings.ScriptsPath) Then AddFileBrowserDir(My.Settings.ScriptsPath)
         If My.Settings.FBFolders IsNot Nothing Then
@@ -269,14 +269,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tvFileBrowser_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles tvFileBrowser.MouseDoubleClick
-        If e.Button = Windows.Forms.MouseButtons.Left AndAlso tvFileBrowser.SelectedNode.Nodes.Count = 0 Then
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso tvFileBrowser.SelectedNode IsNot Nothing AndAlso tvFileBrowser.SelectedNode.Nodes.Count = 0 Then
             OpenFileBrowserNode(tvFileBrowser.SelectedNode)
         End If
     End Sub
 
     Private Sub FileBrowserToolBar_BeforeToolDropdown(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinToolbars.BeforeToolDropdownEventArgs) Handles FileBrowserToolBar.BeforeToolDropdown
-        ' The dropdown is cancelled while a folder node is selected.
-        If tvFileBrowser.SelectedNode.Nodes.Count <> 0 Then e.Cancel = True
+        ' The dropdown is cancelled while no node or a folder node is selected.
+        If tvFileBrowser.SelectedNode Is Nothing OrElse tvFileBrowser.SelectedNode.Nodes.Count <> 0 Then e.Cancel = True
     End Sub
 
 
@@ -324,7 +324,7 @@ Partial Public Class frmMain
                 ' The header is 4 identifier characters, a 32-bit version, then the offset and
                 ' length of the first directory entry. This code reads that entry as the entity
                 ' text. BinaryReader reads these values little-endian.
-                Dim reader As New BinaryReader(IO.File.OpenRead(bspPath))
+                Using reader As New BinaryReader(IO.File.OpenRead(bspPath))
                 reader.ReadChars(4)
 
 
@@ -341,6 +341,7 @@ Partial Public Class frmMain
                 reader.Close()
                 ' LF is widened to NewLine because ParseBSPFile splits on NewLine's characters.
                 txt = enc.GetString(bytes).Replace(vbLf, NewLine)
+                End Using
 
             End If
         End If

@@ -106,7 +106,7 @@ Partial Public Class frmMain
             Dim rect As New Rectangle(0, 0, MdiPane.Width, MdiPane.Height)
             brush = New LinearGradientBrush(rect, Color.FromArgb(255, 225, 238, 255), Color.FromArgb(255, 182, 214, 255), LinearGradientMode.Vertical)
             e.Graphics.FillRectangle(brush, rect)
-            e.Graphics.Dispose()
+            brush.Dispose()
         End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -128,6 +128,7 @@ Partial Public Class frmMain
                 brush = New LinearGradientBrush(rect, Color.FromArgb(255, 225, 238, 255), Color.FromArgb(255, 182, 214, 255), LinearGradientMode.Vertical)
                 g.FillRectangle(brush, rect)
                 g.Dispose()
+                brush.Dispose()
             End If
             frm = Nothing
         End Sub

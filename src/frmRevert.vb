@@ -62,11 +62,11 @@ Public Class frmRevert
 
                 Dim Info As SHFILEINFO = GetImageHandle(File)
 
-                ' Images are keyed by the icon handle's text, so files that return the same handle
-                ' share one image-list entry.
-                If Not iml.Images.ContainsKey(Info.hIcon.ToString) Then iml.Images.Add(Info.hIcon.ToString, Icon.FromHandle(Info.hIcon))
+                ' Images are keyed by the icon's system image-list index, so files that return the
+                ' same index share one image-list entry.
+                If Not iml.Images.ContainsKey(Info.iIcon.ToString) Then iml.Images.Add(Info.iIcon.ToString, Icon.FromHandle(Info.hIcon))
 
-                Item.ImageKey = Info.hIcon.ToString
+                Item.ImageKey = Info.iIcon.ToString
 
                 list.Items.Add(Item)
 
@@ -159,9 +159,9 @@ Public Class frmRevert
 
                         Dim Info As SHFILEINFO = GetImageHandle(q.FullName)
 
-                        If Not iml.Images.ContainsKey(Info.hIcon.ToString) Then iml.Images.Add(Info.hIcon.ToString, Icon.FromHandle(Info.hIcon))
+                        If Not iml.Images.ContainsKey(Info.iIcon.ToString) Then iml.Images.Add(Info.iIcon.ToString, Icon.FromHandle(Info.hIcon))
 
-                        Item.ImageKey = Info.hIcon.ToString
+                        Item.ImageKey = Info.iIcon.ToString
 
                         list.Items.Add(Item)
 

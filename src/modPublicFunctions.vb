@@ -204,6 +204,7 @@ Module modPublicFunctions
         tempP = New List(Of clsParameter)
         KeyWords.Add(New clsKeyword("abortifwarmup", "Aborts execution thread if the game is in warmup mode.", tempP))
 
+        tempP = New List(Of clsParameter)
         tempP.Add(New clsParameter("targetname", "The targetname of the entity."))
         KeyWords.Add(New clsKeyword("alertentity", "Alerts (uses) the specified entity.", tempP))
         KeyWords.Add(New clsKeyword("kill", "Kills all entities with the specified targetname.", tempP))
@@ -631,18 +632,18 @@ Module modPublicFunctions
     End Function
 
     ''' <summary>
-    ''' Returns the ImageList index of the file's icon. Images are keyed by the icon handle written
-    ''' as text, so a handle already in the list is not added again.
+    ''' Returns the ImageList index of the file's icon. Images are keyed by the icon's system
+    ''' image-list index written as text, so an icon already in the list is not added again.
     ''' </summary>
     Public Function GetImageInIML(ByVal path As String, ByVal iml As ImageList) As Integer
 
-        Dim pIcon As IntPtr = GetImageHandle(path).hIcon
+        Dim info As SHFILEINFO = GetImageHandle(path)
 
-        If iml.Images.ContainsKey(pIcon.ToString()) = False Then
-            iml.Images.Add(pIcon.ToString(), Icon.FromHandle(pIcon))
+        If iml.Images.ContainsKey(info.iIcon.ToString()) = False Then
+            iml.Images.Add(info.iIcon.ToString(), Icon.FromHandle(info.hIcon))
         End If
 
-        GetImageInIML = iml.Images.IndexOfKey(pIcon.ToString())
+        GetImageInIML = iml.Images.IndexOfKey(info.iIcon.ToString())
     End Function
 
     ''' <summary>
@@ -695,14 +696,17 @@ Module modPublicFunctions
 
         ' An opaque pale blue, set directly on the editor after ApplyToEdit.
         RTB.Gutter.BrushColor = Color.FromArgb(255, 240, 246, 254)
+        RTB.IndentOptions = RTB.IndentOptions And Not CType(1, TextSource.IndentOptions)
         If settings.AutoIndent Then
             RTB.IndentOptions = RTB.IndentOptions Or CType(1, TextSource.IndentOptions)
         End If
+        RTB.Braces.BracesOptions = RTB.Braces.BracesOptions And Not CType(1, TextSource.BracesOptions)
         If settings.MatchBraces Then
             RTB.Braces.BracesOptions = CType(1, TextSource.BracesOptions)
         End If
         RTB.Braces.ForeColor = settings.BraceForeColor
         RTB.Braces.BackColor = settings.BraceBackColor
+        RTB.Braces.FontStyle = RTB.Braces.FontStyle And Not (FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline)
         If settings.BraceBold Then
             RTB.Braces.FontStyle = RTB.Braces.FontStyle Or FontStyle.Bold
         End If
@@ -773,7 +777,7 @@ Module modPublicFunctions
 
                 Dim idx As Integer = -1
 
-                idx = (From b As ILexSyntaxBlock In state.Blocks.Values Where b.Name = "idents" Select b.Index).FirstOrDefault
+                idx = (From b As ILexSyntaxBlock In state.Blocks.Values Where b.Name = "idents" Select b.Index).DefaultIfEmpty(-1).First
 
                 If idx <> -1 Then
                     ' Each call adds a new resword set, so the Contains checks below skip

@@ -100,7 +100,7 @@ Public Class EditorTests
                    Assert.Equal(d.MapName & "}", d.RTB.Text)
                    d.RTB.Text = "}"
                    UI.Click("btnInsertDate")
-                   Assert.Equal(Now.Date.ToString & "}", d.RTB.Text)
+                   Assert.Equal(Now.ToShortDateString & "}", d.RTB.Text)
                    d.RTB.Text = "}"
                    UI.Answer(Sub(f)
                                  CType(f, frmAddComment).txtComment.Text = "first" & vbCrLf & "second"

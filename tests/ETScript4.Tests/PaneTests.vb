@@ -33,6 +33,12 @@ Public Class PaneTests
                    UI.CloseDocs()
                    Dim p = UI.Script("hC_fb.script", "game_manager {}")
                    FileTool("btnRefresh")
+                   ' With no node selected, a double-click opens nothing and the context menu stays shut.
+                   frm.tvFileBrowser.SelectedNode = Nothing
+                   UI.Raise(frm, "tvFileBrowser_MouseDoubleClick", frm.tvFileBrowser, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                   Dim menu As New BeforeToolDropdownEventArgs(frm.FileBrowserToolBar.Tools("ContextMenu"))
+                   UI.Raise(frm, "FileBrowserToolBar_BeforeToolDropdown", frm.FileBrowserToolBar, menu)
+                   Assert.True(menu.Cancel)
                    Dim node = WaitNode(frm, p)
                    Assert.Equal("hC_fb.script", node.Text)
                    Assert.Equal(UI.MapsDir, node.Parent.Name)
@@ -80,6 +86,8 @@ Public Class PaneTests
                        WaitNode(frm, Path.Combine(dir, "hC_x.script"))
 
                        s.FBFolders.Add(empty)
+                       ' A maps folder that is gone is left out.
+                       s.WolfPath = Path.Combine(UI.MapsDir, "hC_gone")
                        FileTool("btnRefresh")
                        WaitNode(frm, Path.Combine(dir, "hC_x.script"))
                        Assert.Equal(1, frm.tvFileBrowser.Nodes.Find(dir, False).Length)
@@ -91,6 +99,7 @@ Public Class PaneTests
                        Assert.Empty(frm.tvFileBrowser.Nodes.Find(dir, False))
                    Finally
                        s.FBFolders = Nothing
+                       s.WolfPath = UI.MapsDir
                        s.Save()
                        Directory.Delete(dir, True)
                        Directory.Delete(empty, True)

@@ -187,6 +187,12 @@ Public Class ToolTests
                    frm.NewFile()
                    UI.Click("btnCloseAll")
                    Assert.Empty(frm.MdiChildren)
+
+                   ' The MDI pane's painter leaves the Graphics it is handed usable.
+                   Using bmp As New Drawing.Bitmap(20, 20), g = Drawing.Graphics.FromImage(bmp)
+                       GetType(Control).GetMethod("OnPaint", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.Controls.OfType(Of MdiClient)().Single(), {New PaintEventArgs(g, New Drawing.Rectangle(0, 0, 20, 20))})
+                       g.FillRectangle(Drawing.Brushes.Red, 0, 0, 1, 1)
+                   End Using
                    SetBackupOn(True)
                End Sub)
     End Sub
