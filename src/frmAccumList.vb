@@ -41,12 +41,12 @@ Public Class frmAccumList
 			cboClasses.Items.AddRange(doc.Classes.ToArray())
 			FindGlobalAccums(doc)
 
-			Dim class1 As clsClass = doc.GetCurrentClass(doc.RTB.Position)
+			Dim currentClass As clsClass = doc.GetCurrentClass(doc.RTB.Position)
 
-			If class1 IsNot Nothing Then
+			If currentClass IsNot Nothing Then
 				' The class is matched by Name and StartLine, so the selected item is one held in
 				' doc.Classes as just loaded.
-				cboClasses.SelectedItem = (From cl As clsClass In doc.Classes Where cl.Name = class1.Name And cl.StartLine = class1.StartLine Select cl).FirstOrDefault()
+				cboClasses.SelectedItem = (From cl As clsClass In doc.Classes Where cl.Name = currentClass.Name And cl.StartLine = currentClass.StartLine Select cl).FirstOrDefault()
 			Else
 				cboClasses.SelectedIndex = 0
 			End If
@@ -55,7 +55,6 @@ Public Class frmAccumList
 			accumListControlEnable = False
 		End If
 
-		'（共通設定）
 		lstGlobal.Enabled = accumListControlEnable
 		lstLocal.Enabled = accumListControlEnable
 		lstGlobalLoc.Enabled = accumListControlEnable

@@ -99,7 +99,7 @@ Public Class frmAutoBackupManager
 		shInfo.szDisplayName = New String(Chr(0), 260)
 		shInfo.szTypeName = New String(Chr(0), 80)
 
-		Dim Ret As IntPtr = SHGetFileInfo(file, 0, shInfo, Marshal.SizeOf(shInfo), 257)
+		SHGetFileInfo(file, 0, shInfo, Marshal.SizeOf(shInfo), SHGFI_ICON Or SHGFI_SMALLICON)
 		Return shInfo
 	End Function
 
@@ -107,7 +107,7 @@ Public Class frmAutoBackupManager
 		Select Case e.Tool.Key
 			Case "btnOpen"
 				If Me.list.SelectedItems.Count > 0 Then
-					Dim FileName As String = CStr(Me.list.SelectedItems(0).Tag.ToString)
+					Dim FileName As String = Me.list.SelectedItems(0).Tag.ToString
 					If FileName <> String.Empty Then
 						Dim frm As frmDoc = frmMain.OpenFile(FileName)
 						If Not frm Is Nothing Then
@@ -115,7 +115,7 @@ Public Class frmAutoBackupManager
                             ' MdiChildren already includes the new document, e.g. a third open
                             ' window gives "Untitled Backup 3"; numbers can repeat after windows
                             ' close.
-                            frm.MapName = "Untitled Backup " & CType(frmMain.MdiChildren.Length, String)
+                            frm.MapName = "Untitled Backup " & frmMain.MdiChildren.Length
 							frm.DocSaved = False
 							frm.DocChanged = True
 							frm.UpdateTitle()
@@ -126,7 +126,7 @@ Public Class frmAutoBackupManager
 
 			Case "btnDelete"
 				If Me.list.SelectedItems.Count > 0 Then
-					Dim filePath As String = CStr(Me.list.SelectedItems(0).Tag.ToString)
+					Dim filePath As String = Me.list.SelectedItems(0).Tag.ToString
 					If filePath <> String.Empty Then
 						If MessageBox.Show("Are you sure you want to delete the selected backup?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 							' File.Delete refuses read-only files, so the attribute is cleared
@@ -148,7 +148,7 @@ Public Class frmAutoBackupManager
 						For Each itm As ListViewItem In Me.list.Items
 							' Delete All walks the listed items, so with a date filter set it
 							' removes only that day's backups, not the whole folder.
-							filePath = CStr(itm.Tag.ToString)
+							filePath = itm.Tag.ToString
 							If filePath <> String.Empty Then
 								File.SetAttributes(filePath, FileAttributes.Normal)
 								File.Delete(filePath)
@@ -229,8 +229,7 @@ Public Class frmAutoBackupManager
 		Dim itm As ListViewItem
 		' Only the calendar day is compared, so any time on the chosen date matches.
 		Dim foundFiles As List(Of FileInfo) = allFiles _
-            .Where(Function(f) File.GetLastWriteTime(f.FullName).Date = dateSelected.Date) _
-            .Select(Function(f) f).ToList()
+            .Where(Function(f) File.GetLastWriteTime(f.FullName).Date = dateSelected.Date).ToList()
 
         For Each fi As IO.FileInfo In foundFiles
 

@@ -270,10 +270,8 @@ Public Class frmDoc
             ' The header line starts with "//" so that OpenFile skips it. With no bookmarks, the
             ' file holds only this line.
             Dim str As String = "// Bookmarks for ETScript"
-            Dim bam As BookMark
             For Each bm As IBookMark In RTB.Source.BookMarks
-                bam = bm
-                str &= nl & bam.Position.X.ToString & "," & bam.Position.Y.ToString
+                str &= nl & bm.Position.X.ToString & "," & bm.Position.Y.ToString
             Next
             ' The script itself has already been written at this point. If writing the bookmarks
             ' fails, the function still returns False.
@@ -364,12 +362,12 @@ Public Class frmDoc
                 ' The items are matched by reference, so cboClasses must have been filled from the
                 ' same Classes list that GetCurrentClass searched. First throws if no item
                 ' matches.
-                cboClasses.SelectedItem = cboClasses.Items.Cast(Of Object).Where(Function(vli As Infragistics.Win.ValueListItem) vli.DataValue Is cur).Select(Function(vli) vli).First
+                cboClasses.SelectedItem = cboClasses.Items.Cast(Of Object).Where(Function(vli As Infragistics.Win.ValueListItem) vli.DataValue Is cur).First
                 ' The event list is rebuilt from cur before searching it, so the event items come
                 ' from cur.Events.
                 UpdateEventList(cur)
                 If curEvt IsNot Nothing Then
-                    cboEvents.SelectedItem = cboEvents.Items.Cast(Of Object).Where(Function(vli As Infragistics.Win.ValueListItem) vli.DataValue Is curEvt).Select(Function(vli) vli).First
+                    cboEvents.SelectedItem = cboEvents.Items.Cast(Of Object).Where(Function(vli As Infragistics.Win.ValueListItem) vli.DataValue Is curEvt).First
                 End If
             End If
         End If

@@ -382,7 +382,7 @@ Partial Public Class frmMain
             End If
         Next
 
-        ' Duplicates (same class, scriptname and targetname) are removed with EventClassComparer.
+        ' Duplicates (same class, scriptname and targetname) are removed with EntityComparer.
         Return Distinct(lstEntities).ToList
     End Function
 

@@ -518,21 +518,21 @@ Module modPublicFunctions
     ''' </summary>
     Public Function GetClasses(ByVal rtb As SyntaxEdit) As List(Of clsClass)
 
-        Dim svbLine As String
+        Dim lineText As String
         Dim tempClass As New clsClass
         Dim tempEve As New clsClassEvent
-        Dim svbTemp = ""
-        Dim svbCom = ""
+        Dim gatheredText = ""
+        Dim commentText = ""
         Dim nContextLine As Integer = 0
 
-        Dim eventList As New List(Of clsClass)
+        Dim classList As New List(Of clsClass)
 
         For i As Integer = 0 To rtb.Lines.Count - 1
-            svbLine = rtb.Lines(i)
+            lineText = rtb.Lines(i)
 
             ' A line holding '{' is handled only as an opening, even if it also holds '}', so a
             ' one-line "name { }" opens a block that this line does not close.
-            If svbLine.Contains("{") Then
+            If lineText.Contains("{") Then
                 ' tempClass.Name being Nothing means no class is open. It is only cleared by
                 ' replacing tempClass when a class closes.
                 If tempClass.Name Is Nothing Then
@@ -540,13 +540,13 @@ Module modPublicFunctions
                     ' '{' removed and trimmed. For example "game_manager", a blank line, then "{"
                     ' gives "game_manager" + NewLine + NewLine + "{", which trims to
                     ' "game_manager".
-                    tempClass.Name = (svbTemp & svbLine).Replace("{", "").Trim
-                    tempClass.Text = svbCom
+                    tempClass.Name = (gatheredText & lineText).Replace("{", "").Trim
+                    tempClass.Text = commentText
 
                     ' When the brace stands alone, the block starts on nContextLine, the last line
                     ' that went into the gathered text, blank lines included. Otherwise it starts
                     ' on the brace line itself.
-                    If svbLine.Trim.StartsWith("{") Then
+                    If lineText.Trim.StartsWith("{") Then
                         tempClass.StartLine = nContextLine
                     Else
                         tempClass.StartLine = i
@@ -555,61 +555,61 @@ Module modPublicFunctions
                     ' The class is added to the result as soon as it opens; its events and EndLine
                     ' are set on it afterwards. A class whose '}' never comes is still returned,
                     ' with EndLine never assigned here.
-                    eventList.Add(tempClass)
-                    svbTemp = String.Empty
-                    svbCom = String.Empty
+                    classList.Add(tempClass)
+                    gatheredText = String.Empty
+                    commentText = String.Empty
                 Else
                     ' Any non-comment lines between the previous event and this '{' become part of
                     ' the event name; Trim removes only the outer whitespace and line breaks.
-                    tempEve.Name = (svbTemp & svbLine).Replace("{", "").Trim
-                    tempEve.Comments = svbCom
+                    tempEve.Name = (gatheredText & lineText).Replace("{", "").Trim
+                    tempEve.Comments = commentText
 
-                    If svbLine.Trim.StartsWith("{") Then
+                    If lineText.Trim.StartsWith("{") Then
                         tempEve.StartLine = nContextLine
                     Else
                         tempEve.StartLine = i
                     End If
 
                     tempClass.Events.Add(tempEve)
-                    svbTemp = String.Empty
-                    svbCom = String.Empty
+                    gatheredText = String.Empty
+                    commentText = String.Empty
                 End If
 
-            ElseIf svbLine.Contains("}") Then
+            ElseIf lineText.Contains("}") Then
                 ' tempEve.Name being Nothing means no event is open, so this '}' closes the class.
                 ' Otherwise it closes the event.
                 If tempEve.Name Is Nothing Then
                     tempClass.EndLine = i
                     tempClass = New clsClass
                 Else
-                    ' At this point svbTemp holds the event body, the lines between its '{' and
+                    ' At this point gatheredText holds the event body, the lines between its '{' and
                     ' '}', each ended with a line break.
-                    tempEve.Text = svbTemp
+                    tempEve.Text = gatheredText
                     tempEve.EndLine = i
-                    svbTemp = String.Empty
+                    gatheredText = String.Empty
                     tempEve = New clsClassEvent
                 End If
             Else
                 ' Comment lines outside an event are collected and attached to the next class (as
                 ' Text) or event (as Comments). Inside an event they fall through and become part
                 ' of the body.
-                If svbLine.TrimStart().StartsWith("//") Then
+                If lineText.TrimStart().StartsWith("//") Then
                     If tempEve.Name Is Nothing OrElse tempClass.Name Is Nothing Then
-                        svbCom &= svbLine
-                        svbCom &= Environment.NewLine
+                        commentText &= lineText
+                        commentText &= Environment.NewLine
                         Continue For
                     End If
                 End If
 
                 ' Every other line, blank ones too, is gathered here; nContextLine then marks it
                 ' as the last gathered line.
-                svbTemp &= svbLine
-                svbTemp &= Environment.NewLine
+                gatheredText &= lineText
+                gatheredText &= Environment.NewLine
                 nContextLine = i
             End If
         Next
 
-        Return eventList
+        Return classList
     End Function
 
     ''' <summary>
@@ -619,14 +619,13 @@ Module modPublicFunctions
     Public Function GetImageHandle(ByVal file As String) As SHFILEINFO
 
         Dim shfi As New SHFILEINFO
-        Dim nRet As IntPtr
         ' Both strings are pre-filled to the fixed buffer sizes declared by SizeConst in
         ' SHFILEINFO.
         shfi.szDisplayName = New String(Chr(0), 260)
         shfi.szTypeName = New String(Chr(0), 80)
 
         ' SHGFI_ICON Or SHGFI_SMALLICON is &H101, requesting an icon handle of the small size.
-        nRet = SHGetFileInfo(file, 0, shfi, Runtime.InteropServices.Marshal.SizeOf(shfi), SHGFI_ICON Or SHGFI_SMALLICON)
+        SHGetFileInfo(file, 0, shfi, Runtime.InteropServices.Marshal.SizeOf(shfi), SHGFI_ICON Or SHGFI_SMALLICON)
 
         Return shfi
     End Function
@@ -647,11 +646,11 @@ Module modPublicFunctions
     End Function
 
     ''' <summary>
-    ''' Removes entities that EventClassComparer counts as equal. The first one in source order is
+    ''' Removes entities that EntityComparer counts as equal. The first one in source order is
     ''' kept.
     ''' </summary>
     Public Function Distinct(Of T As clsEntity)(ByVal source As IEnumerable(Of T)) As IEnumerable(Of T)
-        Return Linq.Enumerable.Distinct(source, New EventClassComparer(Of T))
+        Return Linq.Enumerable.Distinct(source, New EntityComparer(Of T))
     End Function
 
     ''' <summary>
@@ -688,7 +687,7 @@ Module modPublicFunctions
             sett.GutterOptions = sett.GutterOptions Or CType(16, GutterOptions)
         End If
         If settings.HighlightLine Then
-            sett.SeparatorOptions = sett.SeparatorOptions Or CType(1, SeparatorOptions)
+            sett.SeparatorOptions = sett.SeparatorOptions Or SeparatorOptions.HighlightCurrentLine
         End If
         sett.UseSpaces = settings.UseSpaces
 
@@ -696,13 +695,13 @@ Module modPublicFunctions
 
         ' An opaque pale blue, set directly on the editor after ApplyToEdit.
         RTB.Gutter.BrushColor = Color.FromArgb(255, 240, 246, 254)
-        RTB.IndentOptions = RTB.IndentOptions And Not CType(1, TextSource.IndentOptions)
+        RTB.IndentOptions = RTB.IndentOptions And Not TextSource.IndentOptions.AutoIndent
         If settings.AutoIndent Then
-            RTB.IndentOptions = RTB.IndentOptions Or CType(1, TextSource.IndentOptions)
+            RTB.IndentOptions = RTB.IndentOptions Or TextSource.IndentOptions.AutoIndent
         End If
-        RTB.Braces.BracesOptions = RTB.Braces.BracesOptions And Not CType(1, TextSource.BracesOptions)
+        RTB.Braces.BracesOptions = RTB.Braces.BracesOptions And Not TextSource.BracesOptions.Highlight
         If settings.MatchBraces Then
-            RTB.Braces.BracesOptions = CType(1, TextSource.BracesOptions)
+            RTB.Braces.BracesOptions = TextSource.BracesOptions.Highlight
         End If
         RTB.Braces.ForeColor = settings.BraceForeColor
         RTB.Braces.BackColor = settings.BraceBackColor
@@ -811,7 +810,7 @@ Module modPublicFunctions
     ''' "=" treats Nothing and "" as equal. Because And does not short-circuit, all three
     ''' comparisons always run, and neither argument may be Nothing.
     ''' </summary>
-    Public Class EventClassComparer(Of T As clsEntity)
+    Public Class EntityComparer(Of T As clsEntity)
         Implements System.Collections.Generic.IEqualityComparer(Of T)
 
         Public Overloads Function Equals(ByVal x As T, ByVal y As T) As Boolean _

@@ -21,7 +21,7 @@ Public Class EditorTests
         d.RTB.Selection.SelectionLength = d.RTB.Source.TextPointToAbsolutePosition(New Point(x2, y2)) - a
     End Sub
 
-    ''' <summary>J9: Cut, Undo, Redo, Paste, Select All and Copy through the Edit menu, which
+    ''' <summary>Cut, Undo, Redo, Paste, Select All and Copy through the Edit menu, which
     ''' enables Undo only once there is something to undo.</summary>
     <Fact>
     Public Sub EditCommands()
@@ -50,7 +50,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J10: the Find/Replace dialog finds the next match (wrapping), replaces one and
+    ''' <summary>The Find/Replace dialog finds the next match (wrapping), replaces one and
     ''' replaces all; Go To moves the caret to a line and refuses a line outside the text.</summary>
     <Fact>
     Public Sub FindReplaceAndGoTo()
@@ -90,7 +90,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J11: Insert Map Name, Insert Date and Insert Comment (frmAddComment: each line
+    ''' <summary>Insert Map Name, Insert Date and Insert Comment (frmAddComment: each line
     ''' behind "// "; Cancel inserts nothing) at the caret.</summary>
     <Fact>
     Public Sub InsertMapNameDateAndComment()
@@ -117,7 +117,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J12 format: Format Document indents each line by its brace depth (tabs), a
+    ''' <summary>Format Document indents each line by its brace depth (tabs), a
     ''' closing brace lining up with its opening line, braces in comments and strings not
     ''' counted; Format Selection re-indents only the selected lines, with spaces under UseSpaces.</summary>
     <Fact>
@@ -140,7 +140,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J12 line commands: comment / indent / uncomment (the selection still covering the same
+    ''' <summary>Line commands: comment / indent / uncomment (the selection still covering the same
     ''' lines), indent / unindent (the text shown following), untabify / tabify, lowercase, and the
     ''' whitespace (keeping the selection shown) and word wrap toggles that go round through SyntaxSettings.</summary>
     <Fact>
@@ -190,7 +190,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J13: bookmarks toggled from the menu and the gutter, next / previous wrapping
+    ''' <summary>Bookmarks toggled from the menu and the gutter, next / previous wrapping
     ''' around, written to the .bms on save and read back on open (its comment and malformed
     ''' lines skipped), and cleared.</summary>
     <Fact>
@@ -230,7 +230,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J14: once the text has changed, outlining holds a level-0 range for each class
+    ''' <summary>Once the text has changed, outlining holds a level-0 range for each class
     ''' and a level-1 range for each event; Toggle collapses the range at the caret, Collapse All
     ''' and Expand All all of them.</summary>
     <Fact>
@@ -256,7 +256,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J22: Bracket Count marks a third opening level and a closing brace too many (and
+    ''' <summary>Bracket Count marks a third opening level and a closing brace too many (and
     ''' those after it) on their braces; braces in comments and strings are not counted; a run
     ''' on mended text clears the marks.</summary>
     <Fact>
@@ -274,7 +274,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J26: the Options dialog loads the saved settings; Apply saves them and applies them
+    ''' <summary>The Options dialog loads the saved settings; Apply saves them and applies them
     ''' to the open document (line numbers, indenting with spaces, custom colours reaching the
     ''' scheme's styles by index); a Default button and OK do the same on closing; the date example
     ''' follows the format; Reset Template writes the built-in template.</summary>
@@ -328,7 +328,7 @@ Public Class EditorTests
                End Sub)
     End Sub
 
-    ''' <summary>J26 settings store: a colour and a flag still at their defaults come back from
+    ''' <summary>Settings store: a colour and a flag still at their defaults come back from
     ''' Save and Reload with another setting changed (Mono writes them empty: Color.Empty, False).</summary>
     <Fact>
     Public Sub UntouchedDefaultsSurviveSave()

@@ -5,8 +5,8 @@ Imports Infragistics.Win.UltraWinToolbars
 
 Public Class FileTests
 
-    ''' <summary>J2: File > New opens "Untitled N" with the built-in template, then with
-    ''' template.txt once Save as Template (J5) has written it.</summary>
+    ''' <summary>File > New opens "Untitled N" with the built-in template, then with
+    ''' template.txt once Save as Template has written it.</summary>
     <Fact>
     Public Sub NewUsesBuiltInTemplateThenSavedTemplate()
         UI.Run(Sub()
@@ -28,7 +28,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J1: the documents open at exit (one of them changed and saved through the prompt)
+    ''' <summary>The documents open at exit (one of them changed and saved through the prompt)
     ''' are remembered and reopen at the next start;
     ''' without remembered documents (and no .script argument) the start opens one new document.</summary>
     <Fact>
@@ -58,7 +58,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J1: with no maps folder stored the start asks for one, refuses a folder that is
+    ''' <summary>With no maps folder stored the start asks for one, refuses a folder that is
     ''' not ...etmain/maps (host separator) and stores the one that is.</summary>
     <Fact>
     Public Sub FirstRunAsksForMapsFolderAndStoresIt()
@@ -81,7 +81,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J1, run as its own process: a .script named on the command line opens (it enters
+    ''' <summary>Run as its own process: a .script named on the command line opens (it enters
     ''' the stored recent files), and -resetWolfPath clears the stored maps folder.</summary>
     <Fact>
     Public Sub CommandLineOpensScriptAndResetsWolfPath()
@@ -101,7 +101,7 @@ Public Class FileTests
         End Try
     End Sub
 
-    ''' <summary>J3: File > Open opens the files picked together, backing each up on load; opening
+    ''' <summary>File > Open opens the files picked together, backing each up on load; opening
     ''' an open file again (untitled documents open too) activates it and reports it once in the error list.</summary>
     <Fact>
     Public Sub OpenSeveralBacksUpAndReportsAlreadyOpen()
@@ -130,7 +130,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J4: Save writes the text and the .bms bookmarks beside it and drops the '*';
+    ''' <summary>Save writes the text and the .bms bookmarks beside it and drops the '*';
     ''' Save on a new document asks for a path (Save As); Save All saves every document, and the main title follows.</summary>
     <Fact>
     Public Sub SaveSaveAsAndSaveAllWriteTextAndBookmarks()
@@ -169,7 +169,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J6: one changed document asks once, Yes/No/Cancel: Exit answered Cancel keeps the
+    ''' <summary>One changed document asks once, Yes/No/Cancel: Exit answered Cancel keeps the
     ''' program and the document; Close answered Yes saves it and closes it, and the main title follows the document left, then none.</summary>
     <Fact>
     Public Sub CloseAndExitAskOnceForOneChangedDocument()
@@ -206,7 +206,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J6: several changed documents go through frmSaveChanges, all checked and ready to
+    ''' <summary>Several changed documents go through frmSaveChanges, all checked and ready to
     ''' save: Cancel keeps them open; on Exit, Don't Save lets the program close with nothing
     ''' written; Save saves only the checked ones and Close All then closes all.</summary>
     <Fact>
@@ -246,7 +246,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J7: opened files show newest first under Recent Files (at most 10; a listed file
+    ''' <summary>Opened files show newest first under Recent Files (at most 10; a listed file
     ''' keeps its place); an item opens its file; Clear empties the menu.</summary>
     <Fact>
     Public Sub RecentFilesListOpenAndClear()
@@ -276,7 +276,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J8: Lock makes the editor read-only with the lock image on its tab, and the File
+    ''' <summary>Lock makes the editor read-only with the lock image on its tab, and the File
     ''' menu then offers Unlock only; Unlock undoes it.</summary>
     <Fact>
     Public Sub LockAndUnlock()
@@ -302,7 +302,7 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>J9: with no document (the last one closed) the file and edit commands are off,
+    ''' <summary>With no document (the last one closed) the file and edit commands are off,
     ''' also when the File and Edit menus open; with one they follow what the editor can do.</summary>
     <Fact>
     Public Sub MenuItemsEnabledOnlyWhenTheyCanAct()

@@ -47,7 +47,7 @@ Public Class IntelliSenseTests
         Return Enumerable.Range(0, m.Count).Select(Function(i) m(i)).First(Function(x) x.Name = name)
     End Function
 
-    ''' <summary>J15 List Members: accum operators after "accum N", events on a free line of a
+    ''' <summary>List Members: accum operators after "accum N", events on a free line of a
     ''' class, else keywords and distinct BSP script and target names; the member matching the
     ''' word at the caret is preselected; typing "." (one of the parser's completion characters) lists them too.</summary>
     <Fact>
@@ -85,7 +85,7 @@ Public Class IntelliSenseTests
                End Sub)
     End Sub
 
-    ''' <summary>J15 Complete Word: a unique prefix is completed in place; a prefix that several
+    ''' <summary>Complete Word: a unique prefix is completed in place; a prefix that several
     ''' members share shows the list at the first of them, which stays open when Space is released.</summary>
     <Fact>
     Public Sub CompleteWordCompletesUniquePrefixElseLists()
@@ -105,7 +105,7 @@ Public Class IntelliSenseTests
                End Sub)
     End Sub
 
-    ''' <summary>J15: a member picked from the list (double-click) replaces the word at the caret.</summary>
+    ''' <summary>A member picked from the list (double-click) replaces the word at the caret.</summary>
     <Fact>
     Public Sub PickedMemberReplacesWord()
         UI.Run(Sub()
@@ -121,7 +121,7 @@ Public Class IntelliSenseTests
                End Sub)
     End Sub
 
-    ''' <summary>J15 Quick Info: the description of the word under the caret, as the member of
+    ''' <summary>Quick Info: the description of the word under the caret, as the member of
     ''' that place ("trigger" on an event line is the event); nothing for no word.</summary>
     <Fact>
     Public Sub QuickInfoDescribesWordUnderCaret()
@@ -140,7 +140,7 @@ Public Class IntelliSenseTests
                End Sub)
     End Sub
 
-    ''' <summary>J15 Parameter Info: the keyword starting the line with its parameters, the current
+    ''' <summary>Parameter Info: the keyword starting the line with its parameters, the current
     ''' one in bold (two-word keywords count as one), and its description; shown after Space too.</summary>
     <Fact>
     Public Sub ParameterInfoMarksCurrentParameter()
@@ -165,7 +165,7 @@ Public Class IntelliSenseTests
                End Sub)
     End Sub
 
-    ''' <summary>J16: the class and event combos follow the caret; picking a class or an event
+    ''' <summary>The class and event combos follow the caret; picking a class or an event
     ''' selects its line.</summary>
     <Fact>
     Public Sub CombosFollowCaretAndPickSelectsLine()
@@ -189,7 +189,7 @@ Public Class IntelliSenseTests
                End Sub)
     End Sub
 
-    ''' <summary>J16: Next/Previous Class and Event step from the caret's class and event and wrap
+    ''' <summary>Next/Previous Class and Event step from the caret's class and event and wrap
     ''' around, also after an edit has rebuilt the class list.</summary>
     <Fact>
     Public Sub NextPreviousClassAndEventWrapAround()

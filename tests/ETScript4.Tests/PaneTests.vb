@@ -6,7 +6,7 @@ Imports Infragistics.Win.UltraWinToolbars
 ''' <summary>The panes of the main window: script reference, file browser, error list, entity list.</summary>
 Public Class PaneTests
 
-    ''' <summary>J17: the tree shows each command (dots as spaces); selecting one shows its usage
+    ''' <summary>The tree shows each command (dots as spaces); selecting one shows its usage
     ''' and description from IntelXML.</summary>
     <Fact>
     Public Sub ScriptReferenceShowsUsageAndDescription()
@@ -24,7 +24,7 @@ Public Class PaneTests
                End Sub)
     End Sub
 
-    ''' <summary>J18: the browser lists the maps folder's scripts; open, rename (frmRenameFile),
+    ''' <summary>The browser lists the maps folder's scripts; open, rename (frmRenameFile),
     ''' delete (after Yes) act on the selected file.</summary>
     <Fact>
     Public Sub FileBrowserOpensRenamesAndDeletes()
@@ -66,7 +66,7 @@ Public Class PaneTests
                End Sub)
     End Sub
 
-    ''' <summary>J18 folders: Add Folder takes the folder picked in the dialog and remembers it;
+    ''' <summary>Folders: Add Folder takes the folder picked in the dialog and remembers it;
     ''' a folder without scripts is left out; Remove Folder forgets a root.</summary>
     <Fact>
     Public Sub FileBrowserAddsAndRemovesFolders()
@@ -107,7 +107,7 @@ Public Class PaneTests
                End Sub)
     End Sub
 
-    ''' <summary>J19: messages go to the top of the error list and into Errorlog.txt, which stays
+    ''' <summary>Messages go to the top of the error list and into Errorlog.txt, which stays
     ''' read-only; an exception's list entry is its message and its log entry the whole trace.</summary>
     <Fact>
     Public Sub ErrorListNewestFirstAndLogged()
@@ -156,7 +156,7 @@ Public Class PaneTests
                End Sub)
     End Sub
 
-    ''' <summary>J20: the BSP beside the script fills the entity list (named entities only, each
+    ''' <summary>The BSP beside the script fills the entity list (named entities only, each
     ''' once); the three filters narrow it; Select BSP loads another map's entities, and their
     ''' names become reserved words of the highlighter.</summary>
     <Fact>
@@ -195,7 +195,7 @@ Public Class PaneTests
                End Sub)
     End Sub
 
-    ''' <summary>J20 rules: a script with no BSP beside it takes the maps folder's BSP of the same
+    ''' <summary>Rules: a script with no BSP beside it takes the maps folder's BSP of the same
     ''' name (and says so); the entity lump is read from the offset the header gives; a script
     ''' with no BSP at all has no entities.</summary>
     <Fact>

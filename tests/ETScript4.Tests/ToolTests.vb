@@ -9,7 +9,7 @@ Public Class ToolTests
         "\t\tglobalaccum 1 inc 1|\t}|}|door|{|\ttrigger open|\t{|\t\taccum 3 set 1|\t\twm_announce ""accum 4 set 1""|" &
         "\t\taccum 3 abort_if_equal 1|\t}|}|").Replace("|", vbCrLf).Replace("\t", vbTab)
 
-    ''' <summary>J21: global accums and the caret's class's accums are listed with their lines
+    ''' <summary>Global accums and the caret's class's accums are listed with their lines
     ''' (none from comments or strings); double-clicking a line selects it in the editor.</summary>
     <Fact>
     Public Sub AccumListShowsAccumsAndSelectsTheirLines()
@@ -37,7 +37,7 @@ Public Class ToolTests
                End Sub)
     End Sub
 
-    ''' <summary>J23: enabling shows it in the status bar; a backup is a numbered read-only copy
+    ''' <summary>Enabling shows it in the status bar; a backup is a numbered read-only copy
     ''' taking the lowest free number; with 50 kept the oldest goes, so 50 stay.</summary>
     <Fact>
     Public Sub AutoBackupKeepsFiftyNumberedReadOnlyCopies()
@@ -75,7 +75,7 @@ Public Class ToolTests
                End Sub)
     End Sub
 
-    ''' <summary>J24: the manager lists a map's backups, filters them by date, opens one as a new
+    ''' <summary>The manager lists a map's backups, filters them by date, opens one as a new
     ''' unsaved document, deletes one of two (the folder stays) and then all (the folder goes).</summary>
     <Fact>
     Public Sub BackupManagerOpensFiltersAndDeletes()
@@ -118,7 +118,7 @@ Public Class ToolTests
                End Sub)
     End Sub
 
-    ''' <summary>J25: the revert dialog lists the document's backups, filters them by date, shows
+    ''' <summary>The revert dialog lists the document's backups, filters them by date, shows
     ''' the changes against one and reverts the document to it.</summary>
     <Fact>
     Public Sub RevertListsFiltersViewsAndReverts()
@@ -151,7 +151,7 @@ Public Class ToolTests
                End Sub)
     End Sub
 
-    ''' <summary>J27: Split splits the editor and Remove Split undoes it (the Window menu's caption
+    ''' <summary>Split splits the editor and Remove Split undoes it (the Window menu's caption
     ''' follows); the Windows dialog activates, saves and closes documents; Close All closes the rest.</summary>
     <Fact>
     Public Sub SplitWindowsDialogAndCloseAll()
@@ -197,7 +197,7 @@ Public Class ToolTests
                End Sub)
     End Sub
 
-    ''' <summary>J27 view: each pane toggle closes and reopens its pane and the View menu's checks
+    ''' <summary>View: each pane toggle closes and reopens its pane and the View menu's checks
     ''' follow; Customize hides a toolbar; Reset Window Layout brings both back.</summary>
     <Fact>
     Public Sub PaneTogglesAndCustomize()
@@ -244,7 +244,7 @@ Public Class ToolTests
                End Sub)
     End Sub
 
-    ''' <summary>J28: Help > About shows the program's name and version and closes.</summary>
+    ''' <summary>Help > About shows the program's name and version and closes.</summary>
     <Fact>
     Public Sub AboutShowsNameAndVersion()
         UI.Run(Sub()

@@ -2,7 +2,7 @@ Imports ETScript4
 
 Public Class ViewChangesTests
 
-    ''' <summary>J25 view changes: lines only in the backup are marked "-", lines only in the
+    ''' <summary>View changes: lines only in the backup are marked "-", lines only in the
     ''' document "+", and the lines both hold stay unmarked.</summary>
     <Fact>
     Public Sub MarksLinesOnlyInBackupOrDocument()
