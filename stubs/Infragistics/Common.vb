@@ -139,7 +139,7 @@ Namespace Infragistics.Win
     Public Class KeyedItems(Of T As Class)
         Implements IEnumerable(Of T)
 
-        Friend ReadOnly List As New List(Of T)
+        Friend ReadOnly _items As New List(Of T)
         Private ReadOnly keyOf As Func(Of T, String)
         Private ReadOnly added As Action(Of T)
 
@@ -151,24 +151,24 @@ Namespace Infragistics.Win
         Default Public ReadOnly Property Item(key As String) As T
             Get
                 If keyOf Is Nothing Then Return Nothing
-                Return List.FirstOrDefault(Function(x) String.Equals(keyOf(x), key, StringComparison.OrdinalIgnoreCase))
+                Return _items.FirstOrDefault(Function(x) String.Equals(keyOf(x), key, StringComparison.OrdinalIgnoreCase))
             End Get
         End Property
 
         Default Public ReadOnly Property Item(index As Integer) As T
             Get
-                Return List(index)
+                Return _items(index)
             End Get
         End Property
 
         Public ReadOnly Property Count As Integer
             Get
-                Return List.Count
+                Return _items.Count
             End Get
         End Property
 
         Public Sub Add(item As T)
-            List.Add(item)
+            _items.Add(item)
             If added IsNot Nothing Then added(item)
         End Sub
 
@@ -179,11 +179,11 @@ Namespace Infragistics.Win
         End Sub
 
         Public Function GetEnumerator() As IEnumerator(Of T) Implements IEnumerable(Of T).GetEnumerator
-            Return List.GetEnumerator()
+            Return _items.GetEnumerator()
         End Function
 
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
+            Return _items.GetEnumerator()
         End Function
     End Class
 

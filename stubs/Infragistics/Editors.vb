@@ -253,9 +253,9 @@ Namespace Infragistics.Win.UltraWinSchedule
         End Property
 
         Private Sub Report()
-            Dim now = Value
-            If Object.Equals(now, reported) Then Return
-            reported = now
+            Dim current = Value
+            If Object.Equals(current, reported) Then Return
+            reported = current
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
 

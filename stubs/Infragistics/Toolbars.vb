@@ -412,9 +412,8 @@ Namespace Infragistics.Win.UltraWinToolbars
                         If form Is Nothing Then Return
                         Dim index = strip.Items.IndexOf(marker) + 1
                         For Each child In form.MdiChildren
-                            Dim c = child
-                            Dim item As New ToolStripMenuItem(c.Text) With {.Checked = c Is form.ActiveMdiChild}
-                            AddHandler item.Click, Sub() c.Activate()
+                            Dim item As New ToolStripMenuItem(child.Text) With {.Checked = child Is form.ActiveMdiChild}
+                            AddHandler item.Click, Sub() child.Activate()
                             strip.Items.Insert(index, item)
                             index += 1
                             listed.Add(item)
@@ -486,8 +485,8 @@ Namespace Infragistics.Win.UltraWinToolbars
 
         ''' <summary>Sizes the area to the bars it shows (none: zero).</summary>
         Friend Sub Relayout()
-            Dim size = _manager.Toolbars.Where(Function(t) t.Area Is Me AndAlso t.Shown).Sum(Function(t) t.Strip.PreferredSize.Height)
-            If Dock = DockStyle.Top OrElse Dock = DockStyle.Bottom Then Height = size Else Width = size
+            Dim thickness = _manager.Toolbars.Where(Function(t) t.Area Is Me AndAlso t.Shown).Sum(Function(t) t.Strip.PreferredSize.Height)
+            If Dock = DockStyle.Top OrElse Dock = DockStyle.Bottom Then Height = thickness Else Width = thickness
         End Sub
     End Class
 
@@ -593,9 +592,8 @@ Namespace Infragistics.Win.UltraWinToolbars
             ' A tool with a shortcut that no bar or menu shows still answers the shortcut, through a hidden menu item.
             If HostForm IsNot Nothing AndAlso HostForm.MainMenuStrip IsNot Nothing Then
                 For Each tool In Tools.Where(Function(t) t.SharedProps.Shortcut <> Shortcut.None AndAlso t.Items.Count = 0).ToList()
-                    Dim t = tool
-                    Dim hidden As New ToolStripMenuItem With {.ShortcutKeys = CType(t.SharedProps.Shortcut, Keys), .Available = False}
-                    AddHandler hidden.Click, Sub() If t.SharedProps.Enabled Then t.OnClick()
+                    Dim hidden As New ToolStripMenuItem With {.ShortcutKeys = CType(tool.SharedProps.Shortcut, Keys), .Available = False}
+                    AddHandler hidden.Click, Sub() If tool.SharedProps.Enabled Then tool.OnClick()
                     HostForm.MainMenuStrip.Items.Add(hidden)
                 Next
             End If

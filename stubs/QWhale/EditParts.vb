@@ -339,31 +339,30 @@ Namespace QWhale.Editor
     Public Class KeyList
         Friend ReadOnly Bindings As New Dictionary(Of Keys, Action)
 
-        Friend Sub New(ByVal e As SyntaxEdit)
-            Dim u As Func(Of IUndo) = Function() e.Source
-            Bindings(Keys.Control Or Keys.Z) = Sub() u().Undo()
-            Bindings(Keys.Control Or Keys.Y) = Sub() u().Redo()
-            Bindings(Keys.Control Or Keys.Shift Or Keys.Z) = Sub() u().Redo()
-            Bindings(Keys.Control Or Keys.X) = Sub() e.Selection.Cut()
-            Bindings(Keys.Shift Or Keys.Delete) = Sub() e.Selection.Cut()
-            Bindings(Keys.Control Or Keys.C) = Sub() e.Selection.Copy()
-            Bindings(Keys.Control Or Keys.Insert) = Sub() e.Selection.Copy()
-            Bindings(Keys.Control Or Keys.V) = Sub() e.Selection.Paste()
-            Bindings(Keys.Shift Or Keys.Insert) = Sub() e.Selection.Paste()
-            Bindings(Keys.Control Or Keys.A) = Sub() e.Selection.SelectAll()
-            Bindings(Keys.Control Or Keys.Space) = Sub() e.CompleteWord()
-            Bindings(Keys.Control Or Keys.J) = Sub() e.ListMembers()
-            Bindings(Keys.Control Or Keys.Shift Or Keys.Space) = Sub() e.ParameterInfo()
-            Bindings(Keys.Control Or Keys.K) = Sub() e.QuickInfo()
+        Friend Sub New(ByVal edit As SyntaxEdit)
+            Bindings(Keys.Control Or Keys.Z) = Sub() edit.Source.Undo()
+            Bindings(Keys.Control Or Keys.Y) = Sub() edit.Source.Redo()
+            Bindings(Keys.Control Or Keys.Shift Or Keys.Z) = Sub() edit.Source.Redo()
+            Bindings(Keys.Control Or Keys.X) = Sub() edit.Selection.Cut()
+            Bindings(Keys.Shift Or Keys.Delete) = Sub() edit.Selection.Cut()
+            Bindings(Keys.Control Or Keys.C) = Sub() edit.Selection.Copy()
+            Bindings(Keys.Control Or Keys.Insert) = Sub() edit.Selection.Copy()
+            Bindings(Keys.Control Or Keys.V) = Sub() edit.Selection.Paste()
+            Bindings(Keys.Shift Or Keys.Insert) = Sub() edit.Selection.Paste()
+            Bindings(Keys.Control Or Keys.A) = Sub() edit.Selection.SelectAll()
+            Bindings(Keys.Control Or Keys.Space) = Sub() edit.CompleteWord()
+            Bindings(Keys.Control Or Keys.J) = Sub() edit.ListMembers()
+            Bindings(Keys.Control Or Keys.Shift Or Keys.Space) = Sub() edit.ParameterInfo()
+            Bindings(Keys.Control Or Keys.K) = Sub() edit.QuickInfo()
             Bindings(Keys.Control Or Keys.L) = Sub()
-                                                   Dim y As Integer = e.Position.Y
-                                                   e.Selection.SelectionStart = e.Source.LineStart(y)
-                                                   e.Selection.SelectionLength = If(y < e.Source.LineCount - 1, e.Source.LineLength(y) + 1, e.Source.LineLength(y))
-                                                   e.Selection.Cut()
+                                                   Dim y As Integer = edit.Position.Y
+                                                   edit.Selection.SelectionStart = edit.Source.LineStart(y)
+                                                   edit.Selection.SelectionLength = If(y < edit.Source.LineCount - 1, edit.Source.LineLength(y) + 1, edit.Source.LineLength(y))
+                                                   edit.Selection.Cut()
                                                End Sub
-            Bindings(Keys.Control Or Keys.M) = Sub() e.Outlining.ToggleOutlining(Nothing, e.Outlining.GetOutlineRange(e.Position))
-            Bindings(Keys.Control Or Keys.F) = Sub() e.DisplaySearchDialog(e.FindForm())
-            Bindings(Keys.Control Or Keys.G) = Sub() e.DisplayGotoLineDialog(e.FindForm())
+            Bindings(Keys.Control Or Keys.M) = Sub() edit.Outlining.ToggleOutlining(Nothing, edit.Outlining.GetOutlineRange(edit.Position))
+            Bindings(Keys.Control Or Keys.F) = Sub() edit.DisplaySearchDialog(edit.FindForm())
+            Bindings(Keys.Control Or Keys.G) = Sub() edit.DisplayGotoLineDialog(edit.FindForm())
         End Sub
 
         ''' <summary>Removes the binding of keys (state: the key chord state, 0 for single keys).</summary>

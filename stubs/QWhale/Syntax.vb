@@ -140,10 +140,10 @@ Namespace QWhale.Syntax.Lexer
             Dim root As XmlElement = doc.DocumentElement
             sch.LineComment = root.GetAttribute("LineComment")
             For Each el As XmlElement In root.SelectNodes("Style")
-                Dim st As New LexStyle With {.Name = el.GetAttribute("Name")}
-                If el.HasAttribute("ForeColor") Then st.ForeColor = ColorTranslator.FromHtml(el.GetAttribute("ForeColor"))
-                If el.HasAttribute("BackColor") Then st.BackColor = ColorTranslator.FromHtml(el.GetAttribute("BackColor"))
-                sch._styles.Add(st)
+                Dim style As New LexStyle With {.Name = el.GetAttribute("Name")}
+                If el.HasAttribute("ForeColor") Then style.ForeColor = ColorTranslator.FromHtml(el.GetAttribute("ForeColor"))
+                If el.HasAttribute("BackColor") Then style.BackColor = ColorTranslator.FromHtml(el.GetAttribute("BackColor"))
+                sch._styles.Add(style)
             Next
             For Each stEl As XmlElement In root.SelectNodes("State")
                 Dim state As New LexState

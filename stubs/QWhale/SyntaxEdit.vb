@@ -571,8 +571,8 @@ Namespace QWhale.Editor
         ''' <summary>One of the lexer's CodeCompletionChars, typed while its Options hold CodeCompletion, goes in
         ''' and then lists the members.</summary>
         Private Sub View_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
-            Dim p As QWhale.Syntax.Parser = TryCast(_lexer, QWhale.Syntax.Parser)
-            If e.Handled OrElse p Is Nothing OrElse (p.Options And QWhale.Syntax.SyntaxOptions.CodeCompletion) = 0 OrElse Array.IndexOf(p.CodeCompletionChars, e.KeyChar) < 0 Then Return
+            Dim parser As QWhale.Syntax.Parser = TryCast(_lexer, QWhale.Syntax.Parser)
+            If e.Handled OrElse parser Is Nothing OrElse (parser.Options And QWhale.Syntax.SyntaxOptions.CodeCompletion) = 0 OrElse Array.IndexOf(parser.CodeCompletionChars, e.KeyChar) < 0 Then Return
             SyncFromView()
             e.Handled = ReplaceText(_selStart, _selLen, e.KeyChar)
             If e.Handled Then ListMembers()
