@@ -208,12 +208,14 @@ Public Class frmDoc
                 e.Cancel = True
             ElseIf r = Windows.Forms.DialogResult.Yes Then
                 ' A document that has been saved before is saved to its existing path. Otherwise
-                ' the user is asked for a path. Answering No closes without saving.
+                ' the user is asked for a path, and cancelling that leaves the document changed and
+                ' open. Answering No closes without saving.
                 If DocSaved Then
                     frmMain.SaveFile(Me)
                 Else
                     frmMain.SaveFileAs(Me)
                 End If
+                e.Cancel = DocChanged
             End If
         End If
     End Sub

@@ -144,13 +144,14 @@ Partial Public Class frmMain
             If d = DialogResult.Yes Then
                 For Each docChanged In frms.DocsToSave
                     ' Documents with DocSaved set go through SaveFile; the rest go through
-                    ' SaveFileAs.
+                    ' SaveFileAs, and cancelling that cancels Close All.
                     If docChanged.DocSaved Then
                         SaveFile(docChanged)
                     Else
                         SaveFileAs(docChanged)
                     End If
                 Next
+                If frms.DocsToSave.Any(Function(doc) doc.DocChanged) Then Exit Sub
             ElseIf d = DialogResult.Cancel Then
                 Exit Sub
             End If

@@ -114,7 +114,7 @@ Partial Public Class frmMain
             dr = sc.ShowDialog()
             If dr = Windows.Forms.DialogResult.Yes Then
                 ' Documents that have never been saved get a Save As dialog. Cancelling it leaves
-                ' that document unsaved while closing goes on.
+                ' that document changed, and the exit is cancelled.
                 For Each item As frmDoc In sc.DocsToSave
                     If item.DocSaved Then
                         SaveFile(item)
@@ -123,7 +123,7 @@ Partial Public Class frmMain
                     End If
                 Next
                 RememberDocs()
-                e.Cancel = False
+                e.Cancel = sc.DocsToSave.Any(Function(doc) doc.DocChanged)
             ElseIf dr = Windows.Forms.DialogResult.Cancel Then
                 e.Cancel = True
             ElseIf dr = Windows.Forms.DialogResult.No Then

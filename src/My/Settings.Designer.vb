@@ -609,7 +609,9 @@ Namespace My
                     If AutoBackup Then
                         frmMain.DisableAutoBackup()
                     Else
-                        frmMain.EnableAutoBackup()
+                        ' Enabling waits until the new value is stored and saved: its backup
+                        ' reloads the settings and reads this one.
+                        frmMain.BeginInvoke(New MethodInvoker(AddressOf frmMain.EnableAutoBackup))
                     End If
                 End If
             End If

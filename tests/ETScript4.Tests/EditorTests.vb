@@ -277,7 +277,8 @@ Public Class EditorTests
     ''' <summary>The Options dialog loads the saved settings; Apply saves them and applies them
     ''' to the open document (line numbers, indenting with spaces, custom colours reaching the
     ''' scheme's styles by index); a Default button and OK do the same on closing; the date example
-    ''' follows the format; Reset Template writes the built-in template.</summary>
+    ''' follows the format; Reset Template writes the built-in template; enabling Auto-Backup in
+    ''' the same OK keeps the other changes and backs the document up once.</summary>
     <Fact>
     Public Sub OptionsLoadSaveAndApply()
         UI.Run(Sub()
@@ -285,6 +286,9 @@ Public Class EditorTests
                    Dim d = Doc("a")
                    Dim tpl = AppDataPath & "\template.txt"
                    Dim oldTpl = If(File.Exists(tpl), File.ReadAllText(tpl), Nothing)
+                   Dim abDir = AppDataPath & "\AutoBackup\Untitled"
+                   Dim baks = Function() If(Directory.Exists(abDir), Directory.GetFiles(abDir, "*.bak"), {})
+                   Dim before = baks()
                    Try
                        st.UseSpaces = False
                        st.kwForeColor = Color.Red
@@ -312,12 +316,22 @@ Public Class EditorTests
                        tabs.SelectedTab = tabs.TabPages.Cast(Of TabPage)().First(Function(t) t.Contains(o.btnKwDefault))
                        o.btnKwDefault.PerformClick()
                        o.chkLineNumbers.Checked = True
+                       o.cboDateFormat.Text = "yyyy.MM"
+                       o.chkAB_Enable.Checked = True
+                       o.chkAB_BackupOnEnable.Checked = True
                        o.btnOK.PerformClick()
+                       UI.Pump()
+                       Assert.Single(baks().Except(before))
                        Assert.Equal(Color.Blue, styles(2).ForeColor)
                        Assert.Equal(QWhale.Editor.GutterOptions.PaintLineNumbers, d.RTB.Gutter.Options And QWhale.Editor.GutterOptions.PaintLineNumbers)
                        st.Reload()
-                       Assert.Equal("yyyy", st.DateFormat)
+                       Assert.Equal("yyyy.MM", st.DateFormat)
                    Finally
+                       For Each f In baks().Except(before)
+                           File.SetAttributes(f, FileAttributes.Normal)
+                           File.Delete(f)
+                       Next
+                       st.AutoBackup = False
                        st.UseCustomScheme = False
                        st.DateFormat = ""
                        st.comForeColor = Color.Green

@@ -170,7 +170,8 @@ Public Class FileTests
     End Sub
 
     ''' <summary>One changed document asks once, Yes/No/Cancel: Exit answered Cancel keeps the
-    ''' program and the document; Close answered Yes saves it and closes it, and the main title follows the document left, then none.</summary>
+    ''' program and the document; Close answered Yes saves it and closes it, and the main title
+    ''' follows the document left; Yes on a new document with its Save As cancelled keeps it open.</summary>
     <Fact>
     Public Sub CloseAndExitAskOnceForOneChangedDocument()
         UI.Run(Sub()
@@ -200,7 +201,15 @@ Public Class FileTests
                    Assert.True(doc.IsDisposed)
                    Assert.Equal("// changed", File.ReadAllText(a))
                    Assert.StartsWith(other.Text & " - [ " & Application.ProductName & " ]", frm.Text)
+                   other.RTB.Text = "// typed"
+                   UI.Answer(Sub(f)
+                                 UI.AnswerBox(DialogResult.Cancel)
+                                 f.DialogResult = DialogResult.Yes
+                             End Sub)
                    UI.Click("btnClose")
+                   Assert.False(other.IsDisposed)
+                   Assert.Equal("// typed", other.RTB.Text)
+                   UI.CloseDocs()
                    Assert.Equal(Application.ProductName, frm.Text)
                    Cleanup()
                End Sub)
@@ -208,7 +217,8 @@ Public Class FileTests
 
     ''' <summary>Several changed documents go through frmSaveChanges, all checked and ready to
     ''' save: Cancel keeps them open; on Exit, Don't Save lets the program close with nothing
-    ''' written; Save saves only the checked ones and Close All then closes all.</summary>
+    ''' written; Save with a new document's Save As cancelled keeps all open, on Exit and Close All;
+    ''' Save saves only the checked ones and Close All then closes all.</summary>
     <Fact>
     Public Sub SeveralChangedDocumentsGoThroughSaveChanges()
         UI.Run(Sub()
@@ -232,6 +242,26 @@ Public Class FileTests
                    UI.Raise(frm, "frmMain_FormClosing", frm, e)
                    Assert.False(e.Cancel)
                    Assert.Equal("// one", File.ReadAllText(a))
+
+                   Dim nd = frm.NewFile()
+                   nd.RTB.Text = "// new"
+                   Dim saveNewOnly = Sub(f As Form)
+                                         Dim sc = DirectCast(f, frmSaveChanges)
+                                         For Each i In sc.list.Items.Cast(Of ListViewItem)()
+                                             i.Checked = i.Tag Is nd
+                                         Next
+                                         UI.AnswerBox(DialogResult.Cancel)
+                                         sc.btnSave.PerformClick()
+                                     End Sub
+                   e = New FormClosingEventArgs(CloseReason.UserClosing, False)
+                   UI.Answer(saveNewOnly)
+                   UI.Raise(frm, "frmMain_FormClosing", frm, e)
+                   Assert.True(e.Cancel)
+                   UI.Answer(saveNewOnly)
+                   UI.Click("btnCloseAll")
+                   Assert.Equal(3, Docs(frm).Count)
+                   nd.ClosedByCloseAll = True
+                   nd.Close()
 
                    UI.Answer(Sub(f)
                                  Dim sc = DirectCast(f, frmSaveChanges)
